@@ -1,0 +1,176 @@
+Imports Microsoft.Win32
+
+Partial Public Class Form_Main
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Friend makes these controls reachable from anywhere in the assembly. Because they are
+    ''' declared WithEvents, assigning a new control to one of these fields moves its Handles-bound
+    ''' handlers to the new control and detaches them from the old one.
+    ''' </summary>
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents lblSel5 As System.Windows.Forms.Label
+    Friend WithEvents lblSel6 As System.Windows.Forms.Label
+    Friend WithEvents lblSel7 As System.Windows.Forms.Label
+    Friend WithEvents lblSel8 As System.Windows.Forms.Label
+    Friend WithEvents lblSel9 As System.Windows.Forms.Label
+    Friend WithEvents lblSel10 As System.Windows.Forms.Label
+    Friend WithEvents lblSel11 As System.Windows.Forms.Label
+    Friend WithEvents lblSel12 As System.Windows.Forms.Label
+    Friend WithEvents bn6 As System.Windows.Forms.Label
+    Friend WithEvents lblSel3 As System.Windows.Forms.Label
+    Friend WithEvents lblSel13 As System.Windows.Forms.Label
+    Friend WithEvents bn5 As System.Windows.Forms.Label
+    Friend WithEvents lblSel14 As System.Windows.Forms.Label
+    Friend WithEvents bn4 As System.Windows.Forms.Label
+    Friend WithEvents bn3 As System.Windows.Forms.Label
+    Friend WithEvents bn2 As System.Windows.Forms.Label
+    Friend WithEvents lblSel15 As System.Windows.Forms.Label
+    Friend WithEvents lblSel16 As System.Windows.Forms.Label
+    Friend WithEvents lblSel4 As System.Windows.Forms.Label
+    Friend WithEvents lblSel17 As System.Windows.Forms.Label
+    Friend WithEvents bn1 As System.Windows.Forms.Label
+    Friend WithEvents lblSel18 As System.Windows.Forms.Label
+    Friend WithEvents bp6 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblSel19 As System.Windows.Forms.Label
+    Friend WithEvents lblSel20 As System.Windows.Forms.Label
+    Friend WithEvents bp5 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblSel21 As System.Windows.Forms.Label
+    Friend WithEvents lblSel22 As System.Windows.Forms.Label
+    Friend WithEvents lblSel23 As System.Windows.Forms.Label
+    Friend WithEvents lblSelectionName As System.Windows.Forms.Label
+    Friend WithEvents lblThemeGroup As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents bp4 As System.Windows.Forms.PictureBox
+    Friend WithEvents bp3 As System.Windows.Forms.PictureBox
+    Friend WithEvents bp2 As System.Windows.Forms.PictureBox
+    Friend WithEvents bp1 As System.Windows.Forms.PictureBox
+    Friend WithEvents bn9 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' A ToolTip is a component, not a control. It is not placed on the form but attaches text to
+    ''' controls through SetToolTip.
+    ''' </summary>
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents bn8 As System.Windows.Forms.Label
+    Friend WithEvents bn7 As System.Windows.Forms.Label
+    Friend WithEvents bp9 As System.Windows.Forms.PictureBox
+    Friend WithEvents bp8 As System.Windows.Forms.PictureBox
+    Friend WithEvents bp7 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblpageinfo As System.Windows.Forms.Label
+    Friend WithEvents btnBlast As System.Windows.Forms.Button
+    Friend WithEvents lbl_rtt As System.Windows.Forms.Label
+    Friend WithEvents lbl_backtobrowse As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lbl_selectedinfo As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents chk_preserve As System.Windows.Forms.CheckBox
+    Friend WithEvents preview_picture As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents bl8 As System.Windows.Forms.Button
+    Friend WithEvents bl7 As System.Windows.Forms.Button
+    Friend WithEvents bl6 As System.Windows.Forms.Button
+    Friend WithEvents bl5 As System.Windows.Forms.Button
+    Friend WithEvents bl1 As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents bb23 As System.Windows.Forms.Button
+    Friend WithEvents bb22 As System.Windows.Forms.Button
+    Friend WithEvents bb21 As System.Windows.Forms.Button
+    Friend WithEvents bb20 As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents bb19 As System.Windows.Forms.Button
+    Friend WithEvents bb18 As System.Windows.Forms.Button
+    Friend WithEvents bb17 As System.Windows.Forms.Button
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents bb16 As System.Windows.Forms.Button
+    Friend WithEvents bb15 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents bb14 As System.Windows.Forms.Button
+    Friend WithEvents bb13 As System.Windows.Forms.Button
+    Friend WithEvents bb12 As System.Windows.Forms.Button
+    Friend WithEvents bb11 As System.Windows.Forms.Button
+    Friend WithEvents bb10 As System.Windows.Forms.Button
+    Friend WithEvents bb9 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents bb8 As System.Windows.Forms.Button
+
+    ''' <summary>
+    ''' It is Public, so other classes can read and change it. Nothing on this form alone controls
+    ''' its value.
+    ''' </summary>
+    Public holdnow As Boolean
+    ''' <summary>
+    ''' Point is a structure, so copies of this field are independent values. It starts at (0,0)
+    ''' before any assignment.
+    ''' </summary>
+    Dim mouse_offset As Point
+    ''' <summary>
+    ''' The default is False, so any state that depends on this flag begins off.
+    ''' </summary>
+    Dim dragging As Boolean
+    ''' <summary>
+    ''' These start as False, Nothing and 0 until they are assigned. Code that reads them before
+    ''' then sees those defaults, not the user's settings.
+    ''' </summary>
+    Dim oDXT3Option As Boolean
+    Dim oCloudResolution As Integer
+    ''' <summary>
+    ''' This is a Public String and is Nothing until set. The VB = operator treats Nothing and "" as
+    ''' equal, but String.Equals does not.
+    ''' </summary>
+    Public ThemeSelectionName As String
+    ''' <summary>
+    ''' Both names share one As clause, so both are Integer; in VB.NET the type applies to every
+    ''' name in the list. Both start at 0.
+    ''' </summary>
+    Dim CurrentPageNum, NumberofPages As Integer
+    ''' <summary>
+    ''' One entry per page, so its length has to stay in step with the page dimension of
+    ''' SelectionList. It is Nothing until sized.
+    ''' </summary>
+    Dim pageselection() As String ' current selections for each page
+    ''' <summary>
+    ''' The default is 0, so any loop bounded by this count does nothing until the count is set.
+    ''' </summary>
+    Dim pageitemcount As Integer
+    ''' <summary>
+    ''' Both flags start False until assigned.
+    ''' </summary>
+    Dim groupspec As Boolean
+    Dim ssupdated As Boolean
+    ''' <summary>
+    ''' All three are Bitmap because they share one As clause. A Bitmap holds unmanaged GDI+
+    ''' resources that are released by Dispose or finalization, not by dropping the reference.
+    ''' </summary>
+    Dim tb1, tb2, tb2save As Bitmap
+
+#Region " Windows Form Designer generated code "
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    ''' <summary>
+    ''' Shared, so there is one slot for every Form_Main in the process. It starts as Nothing.
+    ''' Disposing the form does not clear this reference, so the field still points at a disposed
+    ''' form until it is reassigned.
+    ''' </summary>
+    Private Shared m_vb6FormDefInstance As Form_Main
+
+    ''' <summary>
+    ''' Shared like the instance above and starts False. A single flag covers all Form_Main objects,
+    ''' not one per form.
+    ''' </summary>
+    Private Shared m_InitializingDefInstance As Boolean
+
+#End Region
+
+End Class
