@@ -824,4 +824,112 @@ Partial Public Class Form_Main
     End Function
 
 
+    ''' <summary>
+    ''' Writes bmp as a DDS file: the 128-byte header ("DDS ", then 124 bytes with fourCC DXT3, width and
+    ''' height), then one 16-byte DXT3 block for each 4x4 block of pixels, block rows from the top. A
+    ''' block holds the 4-bit alpha of its 16 pixels, two RGB565 end colours taken from its own pixels,
+    ''' and for each pixel a 2-bit index to the nearest of the four colours between them. The alpha
+    ''' is read from bmp itself, which already carries it; alphabmp is the unflipped source of it.
+    ''' </summary>
+    Public Sub SaveDXT3asXBMP(ByVal bmp As Bitmap, ByVal alphabmp As Bitmap, ByVal filename As String)
+        Dim bw As New IO.BinaryWriter(New IO.FileStream(filename, IO.FileMode.Create))
+        Dim i, j, k, row, col, bx, by, idx, dist, best As Integer
+        Dim c0, c1 As Integer
+        Dim sb As Sbytes
+        Dim px(15) As Color
+        Dim pal(3) As Color
+
+        'Header: size, flags (caps, height, width, pixel format, linear size), height, width,
+        'linear size, depth, mip count and 11 reserved; pixel format (size, FOURCC flag, "DXT3",
+        'five unused); caps (texture), caps2 to caps4 and a reserved one.
+        bw.Write(System.Text.Encoding.ASCII.GetBytes("DDS "))
+        bw.Write(124)
+        bw.Write(&H81007)
+        bw.Write(bmp.Height)
+        bw.Write(bmp.Width)
+        bw.Write(bmp.Width * bmp.Height)
+        For i = 1 To 13
+            bw.Write(0)
+        Next
+        bw.Write(32)
+        bw.Write(4)
+        bw.Write(System.Text.Encoding.ASCII.GetBytes("DXT3"))
+        For i = 1 To 5
+            bw.Write(0)
+        Next
+        bw.Write(&H1000)
+        For i = 1 To 4
+            bw.Write(0)
+        Next
+
+        For by = 0 To bmp.Height - 4 Step 4
+            For bx = 0 To bmp.Width - 4 Step 4
+                For i = 0 To 15
+                    px(i) = bmp.GetPixel(bx + (i Mod 4), by + (i \ 4))
+                Next
+                'Explicit alpha: two bytes a row, the first pixel in the low nibble...
+                For row = 0 To 3
+                    sb = a4_to_shortbytes(c_alphato4(px(row * 4).A), c_alphato4(px(row * 4 + 1).A), c_alphato4(px(row * 4 + 2).A), c_alphato4(px(row * 4 + 3).A))
+                    bw.Write(sb.b0)
+                    bw.Write(sb.b1)
+                Next
+                'End colours: the two pixels of the block farthest apart...
+                best = -1
+                For i = 0 To 15
+                    For j = i To 15
+                        dist = color_distance(px(i), px(j))
+                        If dist > best Then
+                            best = dist
+                            c0 = c_rgbto16(px(i).R, px(i).G, px(i).B)
+                            c1 = c_rgbto16(px(j).R, px(j).G, px(j).B)
+                        End If
+                    Next
+                Next
+                'The larger colour first keeps every decoder in four-colour mode...
+                If c0 < c1 Then
+                    k = c0
+                    c0 = c1
+                    c1 = k
+                End If
+                pal(0) = color16_to_color(c0)
+                pal(1) = color16_to_color(c1)
+                pal(2) = Color.FromArgb((2 * CInt(pal(0).R) + pal(1).R) \ 3, (2 * CInt(pal(0).G) + pal(1).G) \ 3, (2 * CInt(pal(0).B) + pal(1).B) \ 3)
+                pal(3) = Color.FromArgb((CInt(pal(0).R) + 2 * pal(1).R) \ 3, (CInt(pal(0).G) + 2 * pal(1).G) \ 3, (CInt(pal(0).B) + 2 * pal(1).B) \ 3)
+                sb = integer_to_shortbytes(c0)
+                bw.Write(sb.b0)
+                bw.Write(sb.b1)
+                sb = integer_to_shortbytes(c1)
+                bw.Write(sb.b0)
+                bw.Write(sb.b1)
+                'Indices: one byte a row, the first pixel in the lowest two bits...
+                For row = 0 To 3
+                    idx = 0
+                    For col = 0 To 3
+                        best = 0
+                        For k = 1 To 3
+                            If color_distance(px(row * 4 + col), pal(k)) < color_distance(px(row * 4 + col), pal(best)) Then best = k
+                        Next
+                        idx = idx + best * (4 ^ col)
+                    Next
+                    bw.Write(CByte(idx))
+                Next
+            Next
+        Next
+        bw.Close()
+    End Sub
+
+    Private Function color_distance(ByVal a As Color, ByVal b As Color) As Integer
+        Return (CInt(a.R) - b.R) ^ 2 + (CInt(a.G) - b.G) ^ 2 + (CInt(a.B) - b.B) ^ 2
+    End Function
+
+    ''' <summary>
+    ''' Widens an RGB565 colour to 8 bits a channel, repeating the top bits in the low ones.
+    ''' </summary>
+    Private Function color16_to_color(ByVal incolor As Integer) As Color
+        Dim r As Integer = color16_to_color_byte("R", incolor)
+        Dim g As Integer = color16_to_color_byte("G", incolor)
+        Dim b As Integer = color16_to_color_byte("B", incolor)
+        Return Color.FromArgb(r * 8 + r \ 4, g * 4 + g \ 16, b * 8 + b \ 4)
+    End Function
+
 End Class
