@@ -22,9 +22,9 @@ Partial Public Class Form_Main
 
     Public CurrentThemeName As String
 
-    Private SelectionNames() As String
-    Private SelectionList(,) As String
-    Private ActualSelections() As String
+    Private SelectionNames(23) As String
+    Private SelectionList(23, 500) As String
+    Private ActualSelections(23) As String
 
 #End Region
 
@@ -285,14 +285,14 @@ Partial Public Class Form_Main
     Private Sub browsercall_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonBrowse.MouseDown, lbl_browse.MouseDown
         ' Installation_Path is joined to the file name directly, so it must end with a backslash.
         ' The image is reloaded from disk on every press.
-        ButtonBrowse.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\large-browse-down.png")
+        ButtonBrowse.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\large-browse-down.png"))
         ' The pressed state turns the label white. The matching MouseUp handler restores the
         ' colour (153, 177, 236).
         Me.lbl_browse.ForeColor = Color.White : Me.lbl_browse.Refresh()
 
     End Sub
     Private Sub browsercall_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonBrowse.MouseUp, lbl_browse.MouseUp
-        ButtonBrowse.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\large-browse-up.png")
+        ButtonBrowse.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\large-browse-up.png"))
         Me.lbl_browse.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_browse.Refresh()
         Me.ButtonBrowse.Refresh()
@@ -305,11 +305,11 @@ Partial Public Class Form_Main
 
     End Sub
     Private Sub selcall_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonSelection.MouseDown, lbl_seldetails.MouseDown
-        ButtonSelection.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\seldetail-down.png")
+        ButtonSelection.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\seldetail-down.png"))
         Me.lbl_seldetails.ForeColor = Color.White : Me.lbl_seldetails.Refresh()
     End Sub
     Private Sub selcall_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonSelection.MouseUp, lbl_seldetails.MouseUp
-        ButtonSelection.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\seldetail-up.png")
+        ButtonSelection.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\seldetail-up.png"))
         Me.lbl_seldetails.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_seldetails.Refresh()
         Me.ButtonSelection.Refresh()
@@ -322,29 +322,29 @@ Partial Public Class Form_Main
 
     End Sub
     Private Sub save_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles savebutton.MouseDown, lbl_save.MouseDown
-        savebutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\save-down.png")
+        savebutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\save-down.png"))
         Me.lbl_save.ForeColor = Color.White : Me.lbl_save.Refresh()
     End Sub
     Private Sub save_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles savebutton.MouseUp, lbl_save.MouseUp
-        savebutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\save-up.png")
+        savebutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\save-up.png"))
         Me.lbl_save.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_save.Refresh()
         Me.savebutton.Refresh()
         save_butact()
     End Sub
     Private Sub options_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles optionsbutton.MouseDown, lbl_options.MouseDown
-        optionsbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\options-down.png")
+        optionsbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\options-down.png"))
         Me.lbl_options.ForeColor = Color.White : Me.lbl_options.Refresh()
     End Sub
     Private Sub options_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles optionsbutton.MouseUp, lbl_options.MouseUp
-        optionsbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\options-up.png")
+        optionsbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\options-up.png"))
         Me.optionsbutton.Refresh()
         Me.lbl_options.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_options.Refresh()
         options_act()
     End Sub
     Private Sub end_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles endbutton.MouseDown, lbl_end.MouseDown
-        endbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\quit-down.png")
+        endbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\quit-down.png"))
         Me.lbl_end.ForeColor = Color.White : Me.lbl_end.Refresh()
     End Sub
     ''' <summary>
@@ -352,31 +352,31 @@ Partial Public Class Form_Main
     ''' closing events.
     ''' </summary>
     Private Sub end_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles endbutton.MouseUp, lbl_end.MouseUp
-        endbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\quit-up.png")
+        endbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\quit-up.png"))
         Me.lbl_end.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_end.Refresh()
         Me.endbutton.Refresh()
         End
     End Sub
     Private Sub submit_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles submitbutton.MouseDown, lbl_submit.MouseDown
-        submitbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\submit-down.png")
+        submitbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\submit-down.png"))
         Me.lbl_submit.ForeColor = Color.White : Me.lbl_submit.Refresh()
 
     End Sub
     Private Sub submit_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles submitbutton.MouseUp, lbl_submit.MouseUp
-        submitbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\submit-up.png")
+        submitbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\submit-up.png"))
         Me.lbl_submit.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_submit.Refresh()
         Me.submitbutton.Refresh()
         submit_to_fs9(False)
     End Sub
     Private Sub prop_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles propertiesbutton.MouseDown, lbl_properties.MouseDown
-        propertiesbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\prop-down.png")
+        propertiesbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\prop-down.png"))
         Me.lbl_properties.ForeColor = Color.White : Me.lbl_properties.Refresh()
 
     End Sub
     Private Sub prop_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles propertiesbutton.MouseUp, lbl_properties.MouseUp
-        propertiesbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\prop-up.png")
+        propertiesbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\prop-up.png"))
         Me.propertiesbutton.Refresh()
         Me.lbl_properties.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_properties.Refresh()
@@ -384,24 +384,24 @@ Partial Public Class Form_Main
     End Sub
     Private Sub selectthis_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles selectthisbutton.MouseDown, lbl_select.MouseDown
         ' Reuses the submit button's images.
-        selectthisbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\submit-down.png")
+        selectthisbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\submit-down.png"))
         Me.lbl_select.ForeColor = Color.White : Me.lbl_select.Refresh()
 
     End Sub
     Private Sub selectthis_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles selectthisbutton.MouseUp, lbl_select.MouseUp
-        selectthisbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\submit-up.png")
+        selectthisbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\submit-up.png"))
         Me.selectthisbutton.Refresh()
         Me.lbl_select.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_select.Refresh()
         makeselection()
     End Sub
     Private Sub quicksel_mouse(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles quickselbutton.MouseDown, lbl_quicksel.MouseDown
-        quickselbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\quicksel-down.png")
+        quickselbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\quicksel-down.png"))
         Me.lbl_quicksel.ForeColor = Color.White : Me.lbl_quicksel.Refresh()
 
     End Sub
     Private Sub quicksel_mouseup(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles quickselbutton.MouseUp, lbl_quicksel.MouseUp
-        quickselbutton.Image = Image.FromFile(Me.Installation_Path & "UI_Resources\quicksel-up.png")
+        quickselbutton.Image = Image.FromFile(drawing_path(Me.Installation_Path & "UI_Resources\quicksel-up.png"))
         Me.lbl_quicksel.ForeColor = Color.FromArgb(255, 153, 177, 236)
         Me.lbl_quicksel.Refresh()
         Me.quickselbutton.Refresh()

@@ -122,8 +122,8 @@ Partial Public Class Form_Main
                 ' Random and Wx-Influenced entries have no per-theme screenshot, so fixed UI
                 ' images stand in for them.
                 If InStr(ActiveName, "Random") > 0 Or InStr(ActiveName, "Wx-Influenced") > 0 Then
-                    If InStr(ActiveName, "Random") > 0 Then ssbmp = New Bitmap(Installation_Path + "UI_Resources\randomshot.bmp")
-                    If InStr(ActiveName, "Wx-Influenced") > 0 Then ssbmp = New Bitmap(Installation_Path + "UI_Resources\wxinfluenced.bmp")
+                    If InStr(ActiveName, "Random") > 0 Then ssbmp = New Bitmap(drawing_path(Installation_Path + "UI_Resources\randomshot.bmp"))
+                    If InStr(ActiveName, "Wx-Influenced") > 0 Then ssbmp = New Bitmap(drawing_path(Installation_Path + "UI_Resources\wxinfluenced.bmp"))
                     ginner = Graphics.FromImage(tb1)
                     ginner.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
                     ginner.DrawImage(ssbmp, 0, 0, 300, 216)
@@ -132,9 +132,9 @@ Partial Public Class Form_Main
                     ginner.Dispose()
                 Else
                     If Dir(jpgname) = "" Then
-                        ssbmp = New Bitmap(smallname)
+                        ssbmp = New Bitmap(drawing_path(smallname))
                     Else
-                        ssbmp = New Bitmap(jpgname)
+                        ssbmp = New Bitmap(drawing_path(jpgname))
                     End If
                     ginner = Graphics.FromImage(tb1)
                     ginner.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
@@ -146,7 +146,7 @@ Partial Public Class Form_Main
             Catch eIV As Exception
                 Try
                     Dim tbitmap As Bitmap
-                    tbitmap = New Bitmap(bigname)
+                    tbitmap = New Bitmap(drawing_path(bigname))
                     Dim tb As New Bitmap(300, 216)
                     Dim g As Graphics
                     g = Graphics.FromImage(tb)
@@ -156,7 +156,7 @@ Partial Public Class Form_Main
                     tbitmap.Dispose()
                 Catch
                     Dim tbitmap As Bitmap
-                    tbitmap = New Bitmap(Installation_Path + "UI_Resources\noshot.bmp")
+                    tbitmap = New Bitmap(drawing_path(Installation_Path + "UI_Resources\noshot.bmp"))
                     Dim tb As New Bitmap(300, 216)
                     Dim g As Graphics
                     g = Graphics.FromImage(tb)
@@ -181,7 +181,7 @@ Partial Public Class Form_Main
             tb2save = ts
 
             ' The mask must be at least 300x216, or GetPixel throws inside the loop.
-            Dim maskbmp As New Bitmap(Installation_Path + "UI_Resources\ssmask.bmp")
+            Dim maskbmp As New Bitmap(drawing_path(Installation_Path + "UI_Resources\ssmask.bmp"))
             ' Only indices 0–299 by 0–215 are used, matching the 300x216 bitmap.
             Dim z(300, 225) As Byte
             Dim w(300, 225) As Byte
@@ -221,8 +221,8 @@ Partial Public Class Form_Main
                 tb = New Bitmap(75, 75)
                 Dim ssbmp As Bitmap
                 If InStr(ActiveName, "Random") > 0 Or InStr(ActiveName, "Wx-Influenced") > 0 Then
-                    If InStr(ActiveName, "Random") > 0 Then ssbmp = New Bitmap(Installation_Path + "UI_Resources\randomshot.bmp")
-                    If InStr(ActiveName, "Wx-Influenced") > 0 Then ssbmp = New Bitmap(Installation_Path + "UI_Resources\wxinfluenced.bmp")
+                    If InStr(ActiveName, "Random") > 0 Then ssbmp = New Bitmap(drawing_path(Installation_Path + "UI_Resources\randomshot.bmp"))
+                    If InStr(ActiveName, "Wx-Influenced") > 0 Then ssbmp = New Bitmap(drawing_path(Installation_Path + "UI_Resources\wxinfluenced.bmp"))
                     g = Graphics.FromImage(tb)
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
                     g.DrawImage(ssbmp, 0, 0, 75, 75)
@@ -230,9 +230,9 @@ Partial Public Class Form_Main
                     ssbmp.Dispose()
                 Else
                     If Dir(jpgname) = "" Then
-                        ssbmp = New Bitmap(smallname)
+                        ssbmp = New Bitmap(drawing_path(smallname))
                     Else
-                        ssbmp = New Bitmap(jpgname)
+                        ssbmp = New Bitmap(drawing_path(jpgname))
                     End If
                     g = Graphics.FromImage(tb)
                     g.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
@@ -244,7 +244,7 @@ Partial Public Class Form_Main
                 Try
 
                     Dim tbitmap As Bitmap
-                    tbitmap = New Bitmap(bigname)
+                    tbitmap = New Bitmap(drawing_path(bigname))
                     Dim tb2 As New Bitmap(75, 75)
                     Dim g2 As Graphics
                     g2 = Graphics.FromImage(tb2)
@@ -255,7 +255,7 @@ Partial Public Class Form_Main
 
                 Catch
                     Dim tbitmap As Bitmap
-                    tbitmap = New Bitmap(Installation_Path + "UI_Resources\noshot.bmp")
+                    tbitmap = New Bitmap(drawing_path(Installation_Path + "UI_Resources\noshot.bmp"))
                     Dim tb3 As New Bitmap(75, 75)
                     Dim g3 As Graphics
                     g3 = Graphics.FromImage(tb3)

@@ -28,13 +28,13 @@ Partial Public Class Form_Main
         ' If the screenshot cannot be loaded, the last saved preview is shown, or else the bundled
         ' placeholder.
         Try
-            img = New Bitmap(sname)
+            img = New Bitmap(drawing_path(sname))
         Catch ex As Exception
             If Not tb2save Is Nothing Then
                 img = New Bitmap(300, 216)
                 img = tb2save
             Else
-                img = New Bitmap(Installation_Path & "UI_Resources\noshot.bmp")
+                img = New Bitmap(drawing_path(Installation_Path & "UI_Resources\noshot.bmp"))
             End If
         End Try
         ' The preview is always a 300x216 copy, whatever the source size.
@@ -59,7 +59,7 @@ Partial Public Class Form_Main
         End If
         Try
             ' Scales the chosen file to 300x216 with bilinear filtering.
-            tb1 = New Bitmap(sname)
+            tb1 = New Bitmap(drawing_path(sname))
             Dim gfxOblique As Graphics = Graphics.FromImage(tb1)
             tb2 = New Bitmap(300, 216)
             Dim gfxRaised As Graphics = Graphics.FromImage(tb2)
@@ -319,7 +319,7 @@ Partial Public Class Form_Main
                 EncoderParams.Param(0) = Paramm
                 ' The previewed image is saved as shown: 300x216 from a file or prop_action,
                 ' 300x225 from the clipboard.
-                Me.PictureBox2.Image.Save(tname, enocdeinfo, EncoderParams)
+                Me.PictureBox2.Image.Save(drawing_path(tname), enocdeinfo, EncoderParams)
             End If
             Preview_Refresh()
             Selection_Refresh()

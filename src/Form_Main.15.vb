@@ -42,10 +42,10 @@ Partial Public Class Form_Main
             End If
 
 
-            texsource = New Bitmap(strTexturelocation)
-            texsource1 = New Bitmap(strTexturelocation1)
-            texsource2 = New Bitmap(strTexturelocation2)
-            texsource3 = New Bitmap(strTexturelocation3)
+            texsource = New Bitmap(drawing_path(strTexturelocation))
+            texsource1 = New Bitmap(drawing_path(strTexturelocation1))
+            texsource2 = New Bitmap(drawing_path(strTexturelocation2))
+            texsource3 = New Bitmap(drawing_path(strTexturelocation3))
             'Create the bitmaps
             Dim mybmp2 As New Bitmap(512, 512, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
             Dim twobmp2 As New Bitmap(512, 512)
@@ -163,7 +163,7 @@ Partial Public Class Form_Main
                     'this should be function call to the assembly which saves as an XBMP DXT3 and then a BMP as well.
                     SaveDXT3asXBMP(bitmaparray(loopcounter), bmptoDXT3, Installation_Path & "Work\mip" & loopcounter.ToString("d") & ".bmp")
                 Else
-                    bitmaparray(loopcounter).Save(Installation_Path & "Work\mip" & loopcounter.ToString("d") & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                    bitmaparray(loopcounter).Save(drawing_path(Installation_Path & "Work\mip" & loopcounter.ToString("d") & ".bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
                 End If
                 loopcounter += 1
             End While

@@ -468,27 +468,27 @@ Partial Public Class Form_Main
     Private Sub ib_leftarrow_down(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_leftarrow.MouseDown
         ' Image.FromFile throws when the file is missing, so the UI_Resources folder must sit
         ' under Installation_Path for every arrow handler below.
-        ib_leftarrow.Image = Image.FromFile(Installation_Path & "UI_Resources\leftarrow-big-down.png")
+        ib_leftarrow.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\leftarrow-big-down.png"))
     End Sub
     Private Sub ib_leftarrow_up(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_leftarrow.MouseUp
-        ib_leftarrow.Image = Image.FromFile(Installation_Path & "UI_Resources\leftarrow-big-up.png")
+        ib_leftarrow.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\leftarrow-big-up.png"))
     End Sub
     Private Sub ib_rightarrow_down(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_rightarrow.MouseDown
-        ib_rightarrow.Image = Image.FromFile(Installation_Path & "UI_Resources\rightarrow-big-down.png")
+        ib_rightarrow.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\rightarrow-big-down.png"))
     End Sub
     Private Sub ib_rightarrow_up(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_rightarrow.MouseUp
-        ib_rightarrow.Image = Image.FromFile(Installation_Path & "UI_Resources\rightarrow-big-up.png")
+        ib_rightarrow.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\rightarrow-big-up.png"))
     End Sub
     Private Sub ib_leftarrowsmall_down(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_leftarrowsmall.MouseDown
-        ib_leftarrowsmall.Image = Image.FromFile(Installation_Path & "UI_Resources\leftarrow-small-down.png")
+        ib_leftarrowsmall.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\leftarrow-small-down.png"))
     End Sub
     Private Sub ib_leftarrowsmall_up(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_leftarrowsmall.MouseUp
-        ib_leftarrowsmall.Image = Image.FromFile(Installation_Path & "UI_Resources\leftarrow-small-up.png")
+        ib_leftarrowsmall.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\leftarrow-small-up.png"))
     End Sub
     Private Sub ib_rightarrowsmall_down(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_rightarrowsmall.MouseDown
-        ib_rightarrowsmall.Image = Image.FromFile(Installation_Path & "UI_Resources\rightarrow-small-down.png")
+        ib_rightarrowsmall.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\rightarrow-small-down.png"))
     End Sub
     Private Sub ib_rightarrowsmall_up(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ib_rightarrowsmall.MouseUp
-        ib_rightarrowsmall.Image = Image.FromFile(Installation_Path & "UI_Resources\rightarrow-small-up.png")
+        ib_rightarrowsmall.Image = Image.FromFile(drawing_path(Installation_Path & "UI_Resources\rightarrow-small-up.png"))
     End Sub
 End Class

@@ -932,4 +932,13 @@ Partial Public Class Form_Main
         Return Color.FromArgb(r * 8 + r \ 4, g * 4 + g \ 16, b * 8 + b \ 4)
     End Function
 
+    ''' <summary>
+    ''' Paths here are built with "\". File and folder calls accept that under Mono with
+    ''' MONO_IOMAP=all, but System.Drawing does not, so each image load and save passes its path
+    ''' through this to use the system's own separator.
+    ''' </summary>
+    Friend Shared Function drawing_path(ByVal path As String) As String
+        Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+    End Function
+
 End Class

@@ -126,10 +126,10 @@ Partial Public Class Form_Main
         ' detail or browse panel is open; otherwise this panel acts as Quick Select.
         If DetailBox.Visible = True Or BrowseBox.Visible = True Then
             lblPreviewCap.Text = "Preview"
-            preview_picture.Image = System.Drawing.Image.FromFile(Installation_Path & "UI_Resources\preview_larger.png")
+            preview_picture.Image = System.Drawing.Image.FromFile(drawing_path(Installation_Path & "UI_Resources\preview_larger.png"))
         Else
             lblPreviewCap.Text = "Quick Select"
-            preview_picture.Image = System.Drawing.Image.FromFile(Installation_Path & "UI_Resources\quicksel-up.png")
+            preview_picture.Image = System.Drawing.Image.FromFile(drawing_path(Installation_Path & "UI_Resources\quicksel-up.png"))
         End If
 
         'Properties and Select buttons

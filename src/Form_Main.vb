@@ -134,10 +134,9 @@ Partial Public Class Form_Main
     ''' </summary>
     Dim CurrentPageNum, NumberofPages As Integer
     ''' <summary>
-    ''' One entry per page, so its length has to stay in step with the page dimension of
-    ''' SelectionList. It is Nothing until sized.
+    ''' One entry for each of the nine browse slots, 1 to 9; slot 0 is not used.
     ''' </summary>
-    Dim pageselection() As String ' current selections for each page
+    Dim pageselection(9) As String ' current selections for each page
     ''' <summary>
     ''' The default is 0, so any loop bounded by this count does nothing until the count is set.
     ''' </summary>
