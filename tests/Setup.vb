@@ -1,0 +1,54 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' Lays out what the program reads at its start, as start.sh does: a copy of the install data and
+''' of the stand-ins in a temporary folder, and the registry keys that point at them.
+''' </summary>
+Friend Module Setup
+    Friend Function RepoPath(ByVal rel As String) As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(dir, "stubs"))
+            dir = Path.GetDirectoryName(dir.TrimEnd("/"c))
+        Loop
+        Return Path.Combine(dir, rel)
+    End Function
+
+    ''' <summary>
+    ''' Returns the new install folder, ending in a backslash as the registry value does. When
+    ''' firstRun is False the ini names the FS9 folder and the backup is in place, so the start asks
+    ''' nothing and shows no message.
+    ''' </summary>
+    Friend Function NewInstall(Optional ByVal firstRun As Boolean = False) As String
+        Dim root As String = Path.Combine(Path.GetTempPath(), "jalvotro-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(root)
+        Process.Start("cp", String.Format("-a ""{0}"" ""{1}/install""", RepoPath("src/Install"), root)).WaitForExit()
+        Process.Start("cp", String.Format("-a ""{0}"" ""{1}/fs9""", RepoPath("stubs/fs9"), root)).WaitForExit()
+        Process.Start("cp", String.Format("-a ""{0}"" ""{1}/weather""", RepoPath("stubs/weather"), root)).WaitForExit()
+        Dim install As String = root & "/install/"
+        If Not firstRun Then
+            File.WriteAllText(install & "JALVOTRO.ini", File.ReadAllText(install & "JALVOTRO.ini").Replace("FS9Folder = """"", "FS9Folder = """ & root & "/fs9\"""))
+            Directory.CreateDirectory(install & "Original_FS9_Textures")
+            File.Copy(root & "/fs9/Texture/cumulus01.bmp", install & "Original_FS9_Textures/cumulus01.bmp")
+        End If
+        SetKey("SOFTWARE\DraroFen\ASGraphics", "Install_Path", install)
+        SetKey("SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\9.0", "EXE Path", root & "/fs9\")
+        SetKey("SOFTWARE\HiFi\ASv6", "Install_Path", root & "/weather\")
+        Return install
+    End Function
+
+    Friend Sub SetKey(ByVal key As String, ByVal name As String, ByVal value As String)
+        Using k As RegistryKey = Registry.LocalMachine.CreateSubKey(key)
+            k.SetValue(name, value)
+        End Using
+    End Sub
+
+    ''' <summary>Reads a field of the form that only the form itself uses.</summary>
+    Friend Function Field(ByVal form As Object, ByVal name As String) As Object
+        Return form.GetType.GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form)
+    End Function
+
+    ''' <summary>Calls a method of the form that only the form itself calls.</summary>
+    Friend Function Invoke(ByVal form As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return form.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(form, args)
+    End Function
+End Module
