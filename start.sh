@@ -25,6 +25,8 @@ write_key "$machine/drarofen/asgraphics" Install_Path "$run/install\\"
 write_key "$machine/microsoft/microsoft games/flight simulator/9.0" "EXE Path" "$run/fs9\\"
 write_key "$machine/hifi/asv6" Install_Path "$run/weather\\"
 write_key "$run/home/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/explorer/shell folders" AppData "$run/fs9/AppData\\"
+# The forms are laid out for Tahoma and MS Sans Serif: Debian's fonts-wine has look-alikes.
+[ -d /usr/share/wine/fonts ] && ln -sfn /usr/share/wine/fonts "$run/home/.fonts"
 export MONO_REGISTRY_PATH=$run/registry MONO_IOMAP=all XAUTHORITY=${XAUTHORITY:-$HOME/.Xauthority} HOME=$run/home
 exe=$here/src/bin/Debug/net48/$program.exe
 if [ -z "${DISPLAY:-}" ]; then

@@ -254,6 +254,9 @@ Partial Public Class Form_Main
         Me.optionpanel.SuspendLayout()
         Me.savepanel.SuspendLayout()
         Me.SuspendLayout()
+        'The layout and its animations are in pixels of the design; Mono's default font would
+        'otherwise scale the form and its panels apart.
+        Me.AutoScale = False
         '
         'DetailBox
         '
@@ -387,7 +390,7 @@ Partial Public Class Form_Main
         Me.PictureBox7.BackColor = System.Drawing.Color.Transparent
         Me.PictureBox7.Location = New System.Drawing.Point(8, 8)
         Me.PictureBox7.Name = "PictureBox7"
-        Me.PictureBox7.Size = New System.Drawing.Size(32, 32)
+        Me.PictureBox7.Size = New System.Drawing.Size(24, 24)
         Me.PictureBox7.TabIndex = 135
         Me.PictureBox7.TabStop = False
         '
@@ -486,9 +489,9 @@ Partial Public Class Form_Main
         Me.lblSel0.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel0.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel0.ForeColor = System.Drawing.Color.White
-        Me.lblSel0.Location = New System.Drawing.Point(148, 32)
+        Me.lblSel0.Location = New System.Drawing.Point(160, 32)
         Me.lblSel0.Name = "lblSel0"
-        Me.lblSel0.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel0.Size = New System.Drawing.Size(144, 16)
         Me.lblSel0.TabIndex = 500
         Me.ToolTip1.SetToolTip(Me.lblSel0, "Click to preview this selection")
         '
@@ -498,9 +501,9 @@ Partial Public Class Form_Main
         Me.lblSel1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel1.ForeColor = System.Drawing.Color.White
-        Me.lblSel1.Location = New System.Drawing.Point(148, 48)
+        Me.lblSel1.Location = New System.Drawing.Point(160, 48)
         Me.lblSel1.Name = "lblSel1"
-        Me.lblSel1.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel1.Size = New System.Drawing.Size(144, 16)
         Me.lblSel1.TabIndex = 501
         Me.ToolTip1.SetToolTip(Me.lblSel1, "Click to preview this selection")
         '
@@ -510,9 +513,9 @@ Partial Public Class Form_Main
         Me.lblSel2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel2.ForeColor = System.Drawing.Color.White
-        Me.lblSel2.Location = New System.Drawing.Point(148, 128)
+        Me.lblSel2.Location = New System.Drawing.Point(160, 128)
         Me.lblSel2.Name = "lblSel2"
-        Me.lblSel2.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel2.Size = New System.Drawing.Size(144, 16)
         Me.lblSel2.TabIndex = 502
         Me.ToolTip1.SetToolTip(Me.lblSel2, "Click to preview this selection")
         '
@@ -522,9 +525,9 @@ Partial Public Class Form_Main
         Me.lblSel3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel3.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel3.ForeColor = System.Drawing.Color.White
-        Me.lblSel3.Location = New System.Drawing.Point(148, 208)
+        Me.lblSel3.Location = New System.Drawing.Point(160, 208)
         Me.lblSel3.Name = "lblSel3"
-        Me.lblSel3.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel3.Size = New System.Drawing.Size(144, 16)
         Me.lblSel3.TabIndex = 503
         Me.ToolTip1.SetToolTip(Me.lblSel3, "Click to preview this selection")
         '
@@ -534,9 +537,9 @@ Partial Public Class Form_Main
         Me.lblSel4.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel4.ForeColor = System.Drawing.Color.White
-        Me.lblSel4.Location = New System.Drawing.Point(148, 288)
+        Me.lblSel4.Location = New System.Drawing.Point(160, 288)
         Me.lblSel4.Name = "lblSel4"
-        Me.lblSel4.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel4.Size = New System.Drawing.Size(144, 16)
         Me.lblSel4.TabIndex = 504
         Me.ToolTip1.SetToolTip(Me.lblSel4, "Click to preview this selection")
         '
@@ -546,9 +549,9 @@ Partial Public Class Form_Main
         Me.lblSel5.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel5.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel5.ForeColor = System.Drawing.Color.White
-        Me.lblSel5.Location = New System.Drawing.Point(148, 64)
+        Me.lblSel5.Location = New System.Drawing.Point(160, 64)
         Me.lblSel5.Name = "lblSel5"
-        Me.lblSel5.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel5.Size = New System.Drawing.Size(144, 16)
         Me.lblSel5.TabIndex = 505
         Me.ToolTip1.SetToolTip(Me.lblSel5, "Click to preview this selection")
         '
@@ -558,9 +561,9 @@ Partial Public Class Form_Main
         Me.lblSel6.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel6.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel6.ForeColor = System.Drawing.Color.White
-        Me.lblSel6.Location = New System.Drawing.Point(148, 80)
+        Me.lblSel6.Location = New System.Drawing.Point(160, 80)
         Me.lblSel6.Name = "lblSel6"
-        Me.lblSel6.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel6.Size = New System.Drawing.Size(144, 16)
         Me.lblSel6.TabIndex = 506
         Me.ToolTip1.SetToolTip(Me.lblSel6, "Click to preview this selection")
         '
@@ -570,9 +573,9 @@ Partial Public Class Form_Main
         Me.lblSel7.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel7.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel7.ForeColor = System.Drawing.Color.White
-        Me.lblSel7.Location = New System.Drawing.Point(148, 96)
+        Me.lblSel7.Location = New System.Drawing.Point(160, 96)
         Me.lblSel7.Name = "lblSel7"
-        Me.lblSel7.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel7.Size = New System.Drawing.Size(144, 16)
         Me.lblSel7.TabIndex = 507
         Me.ToolTip1.SetToolTip(Me.lblSel7, "Click to preview this selection")
         '
@@ -582,9 +585,9 @@ Partial Public Class Form_Main
         Me.lblSel8.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel8.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel8.ForeColor = System.Drawing.Color.White
-        Me.lblSel8.Location = New System.Drawing.Point(148, 112)
+        Me.lblSel8.Location = New System.Drawing.Point(160, 112)
         Me.lblSel8.Name = "lblSel8"
-        Me.lblSel8.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel8.Size = New System.Drawing.Size(144, 16)
         Me.lblSel8.TabIndex = 508
         Me.ToolTip1.SetToolTip(Me.lblSel8, "Click to preview this selection")
         '
@@ -594,9 +597,9 @@ Partial Public Class Form_Main
         Me.lblSel9.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel9.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel9.ForeColor = System.Drawing.Color.White
-        Me.lblSel9.Location = New System.Drawing.Point(148, 144)
+        Me.lblSel9.Location = New System.Drawing.Point(160, 144)
         Me.lblSel9.Name = "lblSel9"
-        Me.lblSel9.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel9.Size = New System.Drawing.Size(144, 16)
         Me.lblSel9.TabIndex = 509
         Me.ToolTip1.SetToolTip(Me.lblSel9, "Click to preview this selection")
         '
@@ -606,9 +609,9 @@ Partial Public Class Form_Main
         Me.lblSel10.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel10.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel10.ForeColor = System.Drawing.Color.White
-        Me.lblSel10.Location = New System.Drawing.Point(148, 160)
+        Me.lblSel10.Location = New System.Drawing.Point(160, 160)
         Me.lblSel10.Name = "lblSel10"
-        Me.lblSel10.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel10.Size = New System.Drawing.Size(144, 16)
         Me.lblSel10.TabIndex = 510
         Me.ToolTip1.SetToolTip(Me.lblSel10, "Click to preview this selection")
         '
@@ -618,9 +621,9 @@ Partial Public Class Form_Main
         Me.lblSel11.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel11.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel11.ForeColor = System.Drawing.Color.White
-        Me.lblSel11.Location = New System.Drawing.Point(148, 176)
+        Me.lblSel11.Location = New System.Drawing.Point(160, 176)
         Me.lblSel11.Name = "lblSel11"
-        Me.lblSel11.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel11.Size = New System.Drawing.Size(144, 16)
         Me.lblSel11.TabIndex = 511
         Me.ToolTip1.SetToolTip(Me.lblSel11, "Click to preview this selection")
         '
@@ -630,9 +633,9 @@ Partial Public Class Form_Main
         Me.lblSel12.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel12.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel12.ForeColor = System.Drawing.Color.White
-        Me.lblSel12.Location = New System.Drawing.Point(148, 192)
+        Me.lblSel12.Location = New System.Drawing.Point(160, 192)
         Me.lblSel12.Name = "lblSel12"
-        Me.lblSel12.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel12.Size = New System.Drawing.Size(144, 16)
         Me.lblSel12.TabIndex = 512
         Me.ToolTip1.SetToolTip(Me.lblSel12, "Click to preview this selection")
         '
@@ -642,9 +645,9 @@ Partial Public Class Form_Main
         Me.lblSel13.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel13.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel13.ForeColor = System.Drawing.Color.White
-        Me.lblSel13.Location = New System.Drawing.Point(148, 224)
+        Me.lblSel13.Location = New System.Drawing.Point(160, 224)
         Me.lblSel13.Name = "lblSel13"
-        Me.lblSel13.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel13.Size = New System.Drawing.Size(144, 16)
         Me.lblSel13.TabIndex = 513
         Me.ToolTip1.SetToolTip(Me.lblSel13, "Click to preview this selection")
         '
@@ -654,9 +657,9 @@ Partial Public Class Form_Main
         Me.lblSel14.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel14.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel14.ForeColor = System.Drawing.Color.White
-        Me.lblSel14.Location = New System.Drawing.Point(148, 240)
+        Me.lblSel14.Location = New System.Drawing.Point(160, 240)
         Me.lblSel14.Name = "lblSel14"
-        Me.lblSel14.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel14.Size = New System.Drawing.Size(144, 16)
         Me.lblSel14.TabIndex = 514
         Me.ToolTip1.SetToolTip(Me.lblSel14, "Click to preview this selection")
         '
@@ -666,9 +669,9 @@ Partial Public Class Form_Main
         Me.lblSel15.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel15.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel15.ForeColor = System.Drawing.Color.White
-        Me.lblSel15.Location = New System.Drawing.Point(148, 256)
+        Me.lblSel15.Location = New System.Drawing.Point(160, 256)
         Me.lblSel15.Name = "lblSel15"
-        Me.lblSel15.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel15.Size = New System.Drawing.Size(144, 16)
         Me.lblSel15.TabIndex = 515
         Me.ToolTip1.SetToolTip(Me.lblSel15, "Click to preview this selection")
         '
@@ -678,9 +681,9 @@ Partial Public Class Form_Main
         Me.lblSel16.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel16.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel16.ForeColor = System.Drawing.Color.White
-        Me.lblSel16.Location = New System.Drawing.Point(148, 272)
+        Me.lblSel16.Location = New System.Drawing.Point(160, 272)
         Me.lblSel16.Name = "lblSel16"
-        Me.lblSel16.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel16.Size = New System.Drawing.Size(144, 16)
         Me.lblSel16.TabIndex = 516
         Me.ToolTip1.SetToolTip(Me.lblSel16, "Click to preview this selection")
         '
@@ -690,9 +693,9 @@ Partial Public Class Form_Main
         Me.lblSel17.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel17.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel17.ForeColor = System.Drawing.Color.White
-        Me.lblSel17.Location = New System.Drawing.Point(148, 304)
+        Me.lblSel17.Location = New System.Drawing.Point(160, 304)
         Me.lblSel17.Name = "lblSel17"
-        Me.lblSel17.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel17.Size = New System.Drawing.Size(144, 16)
         Me.lblSel17.TabIndex = 517
         Me.ToolTip1.SetToolTip(Me.lblSel17, "Click to preview this selection")
         '
@@ -702,9 +705,9 @@ Partial Public Class Form_Main
         Me.lblSel18.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel18.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel18.ForeColor = System.Drawing.Color.White
-        Me.lblSel18.Location = New System.Drawing.Point(148, 320)
+        Me.lblSel18.Location = New System.Drawing.Point(160, 320)
         Me.lblSel18.Name = "lblSel18"
-        Me.lblSel18.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel18.Size = New System.Drawing.Size(144, 16)
         Me.lblSel18.TabIndex = 518
         Me.ToolTip1.SetToolTip(Me.lblSel18, "Click to preview this selection")
         '
@@ -714,9 +717,9 @@ Partial Public Class Form_Main
         Me.lblSel19.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel19.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel19.ForeColor = System.Drawing.Color.White
-        Me.lblSel19.Location = New System.Drawing.Point(148, 336)
+        Me.lblSel19.Location = New System.Drawing.Point(160, 336)
         Me.lblSel19.Name = "lblSel19"
-        Me.lblSel19.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel19.Size = New System.Drawing.Size(144, 16)
         Me.lblSel19.TabIndex = 519
         Me.ToolTip1.SetToolTip(Me.lblSel19, "Click to preview this selection")
         '
@@ -726,9 +729,9 @@ Partial Public Class Form_Main
         Me.lblSel20.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel20.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel20.ForeColor = System.Drawing.Color.White
-        Me.lblSel20.Location = New System.Drawing.Point(148, 352)
+        Me.lblSel20.Location = New System.Drawing.Point(160, 352)
         Me.lblSel20.Name = "lblSel20"
-        Me.lblSel20.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel20.Size = New System.Drawing.Size(144, 16)
         Me.lblSel20.TabIndex = 520
         Me.ToolTip1.SetToolTip(Me.lblSel20, "Click to preview this selection")
         '
@@ -738,9 +741,9 @@ Partial Public Class Form_Main
         Me.lblSel21.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel21.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel21.ForeColor = System.Drawing.Color.White
-        Me.lblSel21.Location = New System.Drawing.Point(148, 368)
+        Me.lblSel21.Location = New System.Drawing.Point(160, 368)
         Me.lblSel21.Name = "lblSel21"
-        Me.lblSel21.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel21.Size = New System.Drawing.Size(144, 16)
         Me.lblSel21.TabIndex = 521
         Me.ToolTip1.SetToolTip(Me.lblSel21, "Click to preview this selection")
         '
@@ -750,9 +753,9 @@ Partial Public Class Form_Main
         Me.lblSel22.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel22.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel22.ForeColor = System.Drawing.Color.White
-        Me.lblSel22.Location = New System.Drawing.Point(148, 384)
+        Me.lblSel22.Location = New System.Drawing.Point(160, 384)
         Me.lblSel22.Name = "lblSel22"
-        Me.lblSel22.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel22.Size = New System.Drawing.Size(144, 16)
         Me.lblSel22.TabIndex = 522
         Me.ToolTip1.SetToolTip(Me.lblSel22, "Click to preview this selection")
         '
@@ -762,9 +765,9 @@ Partial Public Class Form_Main
         Me.lblSel23.Cursor = System.Windows.Forms.Cursors.Hand
         Me.lblSel23.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblSel23.ForeColor = System.Drawing.Color.White
-        Me.lblSel23.Location = New System.Drawing.Point(148, 400)
+        Me.lblSel23.Location = New System.Drawing.Point(160, 400)
         Me.lblSel23.Name = "lblSel23"
-        Me.lblSel23.Size = New System.Drawing.Size(152, 16)
+        Me.lblSel23.Size = New System.Drawing.Size(144, 16)
         Me.lblSel23.TabIndex = 523
         Me.ToolTip1.SetToolTip(Me.lblSel23, "Click to preview this selection")
         InitializeComponentPart2()

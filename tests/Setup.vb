@@ -30,12 +30,23 @@ Friend Module Setup
             Directory.CreateDirectory(install & "Original_FS9_Textures")
             File.Copy(root & "/fs9/Texture/cumulus01.bmp", install & "Original_FS9_Textures/cumulus01.bmp")
         End If
-        SetKey("SOFTWARE\DraroFen\ASGraphics", "Install_Path", install)
-        SetKey("SOFTWARE\Microsoft\Microsoft Games\Flight Simulator\9.0", "EXE Path", root & "/fs9\")
-        SetKey("SOFTWARE\HiFi\ASv6", "Install_Path", root & "/weather\")
+        SetKey("SOFTWARE\\DraroFen\\ASGraphics", "Install_Path", install)
+        SetKey("SOFTWARE\\Microsoft\\Microsoft Games\\Flight Simulator\\9.0", "EXE Path", root & "/fs9\")
+        SetKey("SOFTWARE\\HiFi\\ASv6", "Install_Path", root & "/weather\")
         Return install
     End Function
 
+    ''' <summary>Shows the main window, whose Load runs the program's own start.</summary>
+    Friend Function ShownForm() As JALVOTRO.Form_Main
+        Dim f As New JALVOTRO.Form_Main
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Mono keeps each key it has read under the very string it was opened by, so a key is written
+    ''' under the string the program opens it by.
+    ''' </summary>
     Friend Sub SetKey(ByVal key As String, ByVal name As String, ByVal value As String)
         Using k As RegistryKey = Registry.LocalMachine.CreateSubKey(key)
             k.SetValue(name, value)
