@@ -63,3 +63,27 @@ Friend Module Setup
         Return form.GetType.GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(form, args)
     End Function
 End Module
+
+''' <summary>
+''' Answers the program's message boxes while a test runs and keeps their texts; a box would
+''' otherwise wait for a click that never comes. It reads the text from Mono's own box form.
+''' </summary>
+Friend Class Messages
+    Implements IDisposable
+    Friend ReadOnly Texts As New List(Of String)
+    Private WithEvents Ticker As New Timer With {.Interval = 50, .Enabled = True}
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            Dim text As Reflection.FieldInfo = box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If text IsNot Nothing Then
+                Texts.Add(CStr(text.GetValue(box)))
+                box.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+    End Sub
+End Class
