@@ -159,6 +159,8 @@ Partial Public Class Form_Main
                 ' DXT3 encodes 4x4 pixel blocks, so only mips 1 to 8 (512 down to 4 pixels) go
                 ' through it.
                 If dxt3option = True And loopcounter < 9 Then
+                    ' Under Mono a bitmap that a Graphics has drawn on is not flipped; a copy is.
+                    bitmaparray(loopcounter) = bitmaparray(loopcounter).Clone()
                     bitmaparray(loopcounter).RotateFlip(RotateFlipType.RotateNoneFlipY)
                     'this should be function call to the assembly which saves as an XBMP DXT3 and then a BMP as well.
                     SaveDXT3asXBMP(bitmaparray(loopcounter), bmptoDXT3, Installation_Path & "Work\mip" & loopcounter.ToString("d") & ".bmp")
