@@ -611,6 +611,8 @@ Public Class Form1
         ' Mirrors the merged image left to right. The preview and the 512x512 save both use this
         ' flipped bitmap. The 256, 128 and 64 saves in BtnSave_Click rebuild from bmpMap and
         ' bmplarge and do not flip.
+        ' Under Mono a bitmap that a Graphics has drawn on is not flipped; a copy is.
+        bmp512 = bmp512.Clone()
         bmp512.RotateFlip(RotateFlipType.RotateNoneFlipX)
         Picture512.Image = bmp512
         Picture512.BackColor = Color.Transparent

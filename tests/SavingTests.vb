@@ -57,9 +57,12 @@ Public Class SavingTests
             Assert.Equal("Fair Map", f.TextBox1.Text)
             f.TextBox1.Text = "Sunny Map"
             f.chkuseIGS.Checked = False
-            ' As an import from a file or the clipboard leaves it (Mono's clipboard holds no images).
-            f.PictureBox2.Image = New Bitmap(300, 216)
-            f.GetType.GetField("ssupdated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, True)
+            Dim shot As String = Path.GetTempFileName() & ".bmp"
+            Using b As New Bitmap(600, 400, Imaging.PixelFormat.Format24bppRgb)
+                b.Save(shot, Imaging.ImageFormat.Bmp)
+            End Using
+            box.Files.Enqueue(shot)
+            f.Button108.PerformClick()
             f.Button109.PerformClick()
             Assert.True(File.Exists(install & "Textures/Clouds/Map/Sunny Map.bmp"))
             Assert.False(File.Exists(install & "Textures/Clouds/Map/Fair Map.bmp"))

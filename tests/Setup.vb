@@ -65,23 +65,33 @@ Friend Module Setup
 End Module
 
 ''' <summary>
-''' Answers the program's message boxes while a test runs and keeps their texts; a box would
-''' otherwise wait for a click that never comes. It reads the text from Mono's own box form.
+''' Answers the program's message boxes while a test runs and keeps their texts, and answers its
+''' file dialogs with the paths queued in Files; either would otherwise wait for a click that never
+''' comes. It reads the text from Mono's own box form.
 ''' </summary>
 Friend Class Messages
     Implements IDisposable
     Friend ReadOnly Texts As New List(Of String)
+    Friend ReadOnly Files As New Queue(Of String)
     Private WithEvents Ticker As New Timer With {.Interval = 50, .Enabled = True}
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
             Dim text As Reflection.FieldInfo = box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim ok As Button = Descendants(box).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
             If text IsNot Nothing Then
                 Texts.Add(CStr(text.GetValue(box)))
                 box.Close()
+            ElseIf ok IsNot Nothing AndAlso Files.Count > 0 AndAlso box.GetType.Assembly Is GetType(Form).Assembly Then
+                Descendants(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Files.Dequeue()
+                ok.PerformClick()
             End If
         Next
     End Sub
+
+    Private Shared Function Descendants(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
