@@ -67,8 +67,8 @@ Public Class SavingTests
             Assert.True(File.Exists(install & "Textures/Clouds/Map/Sunny Map.bmp"))
             Assert.False(File.Exists(install & "Textures/Clouds/Map/Fair Map.bmp"))
             Assert.True(File.Exists(install & "Screenshots/Clouds/Map/Sunny Map.bmp"))
-            Using shot As New Bitmap(install & "Screenshots/Clouds/Map/Sunny Map.jpg")
-                Assert.Equal(New Size(300, 216), shot.Size)
+            Using saved As New Bitmap(install & "Screenshots/Clouds/Map/Sunny Map.jpg")
+                Assert.Equal(New Size(300, 216), saved.Size)
             End Using
             Assert.Contains("5,""Sunny Map""", File.ReadAllLines(install & "filter.lst"))
             Assert.True(Invoke(f, "filterlist_check", 5, "Sunny Map"))
