@@ -17,19 +17,25 @@ Public Class SubmitTests
         Assert.True(Same(fs9 & "cirrus_few.bmp", install & "Textures/Clouds/Cirrus Clouds/FEW/Thin Few/cirrus_few.bmp"))
         Assert.True(Same(fs9 & "sky_dawn.bmp", install & "Textures/Color/Dawn/Warm/Soft/sky_dawn.bmp"))
         Assert.True(Same(fs9 & "haze.bmp", install & "Textures/Environment/Haze/Blueish/Thin/haze.bmp"))
-        Assert.True(Same(fs9 & "runway_lights.bmp", install & "Original_FS9_Textures/../../fs9/Texture/runway_lights.bmp"))
+        Assert.True(Same(fs9 & "runway_lights.bmp", RepoPath("stubs/fs9/Texture/runway_lights.bmp")))
         Assert.Equal(74 + 349524, New FileInfo(fs9 & "cumulus01.bmp").Length)
         Assert.Empty(Directory.GetFiles(install & "Work", "*", SearchOption.AllDirectories))
     End Sub
 
-    <Fact>
-    Public Sub Cloud_file_32_bit_holds_the_map_colour_and_the_layers_blue_as_alpha()
+    ''' <summary>Builds the cloud file as a submit does, for the current theme, and returns it.</summary>
+    Private Shared Function CloudFile(ByVal dxt3 As Boolean, ByVal resolution As Integer) As Byte()
         Dim install As String = NewInstall()
         Using f As Form_Main = ShownForm()
             Directory.CreateDirectory(install & "Work/Texture")
-            Invoke(f, "create_cloudfile", False, 2)
+            Invoke(f, "create_cloudfile", dxt3, resolution)
         End Using
-        Dim d() As Byte = File.ReadAllBytes(install & "Work/Texture/cumulus01.bmp")
+        Assert.Empty(Directory.GetFiles(install & "Work", "mip*"))
+        Return File.ReadAllBytes(install & "Work/Texture/cumulus01.bmp")
+    End Function
+
+    <Fact>
+    Public Sub Cloud_file_32_bit_holds_the_map_colour_and_the_layers_blue_as_alpha()
+        Dim d() As Byte = CloudFile(False, 2)
         Assert.Equal(74 + 349524, d.Length)
         Assert.Equal("BM", Text.Encoding.ASCII.GetString(d, 0, 2))
         Assert.Equal(d.Length, BitConverter.ToInt32(d, 2))
@@ -37,7 +43,6 @@ Public Class SubmitTests
         Assert.Equal(256, BitConverter.ToInt32(d, 18))
         Assert.Equal(32, BitConverter.ToInt16(d, 28))
         Assert.Equal("FS70", Text.Encoding.ASCII.GetString(d, 54, 4))
-        Assert.Empty(Directory.GetFiles(install & "Work", "mip*"))
         ' Rows are stored from the bottom; the layers are flat, Fair Map (235, 240, 250) over
         ' stratus blue 200 (top quarter), wispy blue 90 (second quarter) and cumulus blue 230.
         For Each probe As Integer() In {New Integer() {64, 32, 200}, New Integer() {64, 96, 90}, New Integer() {64, 224, 230}}
@@ -51,12 +56,7 @@ Public Class SubmitTests
 
     <Fact>
     Public Sub Cloud_file_DXT3_holds_one_byte_a_pixel_of_blocks_after_the_headers()
-        Dim install As String = NewInstall()
-        Using f As Form_Main = ShownForm()
-            Directory.CreateDirectory(install & "Work/Texture")
-            Invoke(f, "create_cloudfile", True, 1)
-        End Using
-        Dim d() As Byte = File.ReadAllBytes(install & "Work/Texture/cumulus01.bmp")
+        Dim d() As Byte = CloudFile(True, 1)
         Assert.Equal(74 + 349520, d.Length)
         Assert.Equal(512, BitConverter.ToInt32(d, 18))
         Assert.Equal(16, BitConverter.ToInt16(d, 28))
