@@ -1,5 +1,3 @@
-Imports JALVOTRO
-
 Public Class ChoosingTests
     <Fact>
     Public Sub Quick_select_steps_items_and_groups_and_selecting_loads_the_theme()

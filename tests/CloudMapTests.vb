@@ -1,5 +1,3 @@
-Imports JALVOTRO
-
 Public Class CloudMapTests
     ''' <summary>Writes a flat 512x512 layer; the design utility takes its blue as the alpha.</summary>
     Private Shared Function Layer(ByVal dir As String, ByVal name As String, ByVal c As Color) As String

@@ -1,5 +1,3 @@
-Imports JALVOTRO
-
 Public Class DXT3Tests
     ' Decodes one DXT3 block back to colours with alpha, the way a reader of the file would.
     Private Shared Function DecodeBlock(ByVal d() As Byte, ByVal o As Integer) As Color()

@@ -1,6 +1,3 @@
-Imports JALVOTRO
-Imports Microsoft.Win32
-
 Public Class SavingTests
     <Fact>
     Public Sub Save_theme_writes_the_picks_and_makes_a_full_theme_current()

@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' Lays out what the program reads at its start, as start.sh does: a copy of the install data and
 ''' of the stand-ins in a temporary folder, and the registry keys that point at them.

@@ -1,5 +1,3 @@
-Imports JALVOTRO
-
 Public Class StartTests
     <Fact>
     Public Sub Start_fills_the_lists_from_the_folders_and_loads_the_current_theme()

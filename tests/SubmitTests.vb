@@ -1,5 +1,3 @@
-Imports JALVOTRO
-
 Public Class SubmitTests
     Private Shared Function Same(ByVal a As String, ByVal b As String) As Boolean
         Return File.ReadAllBytes(a).SequenceEqual(File.ReadAllBytes(b))
