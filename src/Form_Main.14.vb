@@ -528,11 +528,15 @@ Partial Public Class Form_Main
                 fname2 = name.Substring(InStr(name, " - ") + 2)
                 ss_path = Installation_Path & "Screenshots\Color\Day\" & name & ".bmp"
                 tx_path = Installation_Path & "Textures\Color\Day\" & fname & "\" & fname2
+                tx_part1 = Installation_Path & "Textures\Color\Day\" & fname
+                tx_part2 = tx_path
             Case 15 'dusk
                 fol = name.Substring(0, InStr(name, " - ") - 1)
                 fol2 = name.Substring(InStr(name, " - ") + 2)
                 ss_path = Installation_Path & "Screenshots\Color\Dusk\" & name & ".bmp"
                 tx_path = Installation_Path & "Textures\Color\Dusk\" & fol & "\" & fol2
+                tx_part1 = Installation_Path & "Textures\Color\Dusk\" & fol
+                tx_part2 = tx_path
             Case 16 'night
                 ss_path = Installation_Path & "Screenshots\Color\Night\" & name & ".bmp"
                 tx_path = Installation_Path & "Textures\Color\Night\" & name

@@ -78,6 +78,23 @@ Public Class SavingTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData(14, "Day", "Clear - Blue", "Clear/Azure")>
+    <InlineData(15, "Dusk", "Warm - Soft", "Gold/Soft")>
+    Public Sub Properties_rename_a_colour_item_with_its_set_folder(ByVal group As Integer, ByVal time As String, ByVal name As String, ByVal newSet As String)
+        Dim install As String = NewInstall()
+        Using f As Form_Main = ShownForm(), box As New Messages
+            Invoke(f, "preview_from_selection", group)
+            Invoke(f, "prop_butact")
+            Assert.Equal(name, f.TextBox1.Text)
+            f.TextBox1.Text = newSet.Replace("/", " - ")
+            f.Button109.PerformClick()
+            Assert.Empty(box.Texts)
+        End Using
+        Assert.True(File.Exists(install & "Textures/Color/" & time & "/" & newSet & "/sky_" & time.ToLower() & ".bmp"))
+        Assert.False(Directory.Exists(install & "Textures/Color/" & time & "/" & name.Replace(" - ", "/")))
+    End Sub
+
     <Fact>
     Public Sub Properties_refuse_a_colour_name_without_group_and_set()
         Dim install As String = NewInstall()
