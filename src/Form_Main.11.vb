@@ -378,9 +378,8 @@ Partial Public Class Form_Main
 
         ' Wrapping assumes the entries sit in columns 1 to numstrings with no gaps, and column 0
         ' is treated as unused. Example: with four entries in columns 1 to 4, stepping back from 1
-        ' gives 4. If no entry matched, currstring is still 0 and this step reaches column -1,
-        ' which is outside the array.
-        If currstring = 1 Then
+        ' gives 4. If no entry matched, currstring is still 0 and the step lands on the last entry.
+        If currstring <= 1 Then
             currstring = numstrings
         Else
             currstring = currstring - 1

@@ -16,6 +16,17 @@ Public Class ChoosingTests
     End Sub
 
     <Fact>
+    Public Sub Quick_select_steps_back_from_a_current_theme_that_is_no_longer_there()
+        Dim install As String = NewInstall()
+        File.WriteAllText(install & "JALVOTRO.ini", File.ReadAllText(install & "JALVOTRO.ini").Replace("Fair Weather", "Old Theme"))
+        Using box As New Messages, f As Form_Main = ShownForm()
+            Assert.Equal("Old Theme", f.lblSelectionName.Text)
+            Invoke(f, "preview_dec")
+            Assert.True(File.Exists(install & "Themes/" & f.lblSelectionName.Text & ".thm"), f.lblSelectionName.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Selection_details_open_show_the_picks_and_a_box_switches_its_group()
         NewInstall()
         Using f As Form_Main = ShownForm()
