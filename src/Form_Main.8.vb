@@ -642,9 +642,9 @@ Partial Public Class Form_Main
             'Check for auto mode command line...
             If Len(cmd) > 3 And InStr(cmd, " ") > 0 Then
                 ' InStr gives the 1-based position of the first quote, so Substring starts just
-                ' after it. With no quote, InStr is 0 and the whole command line is taken. For
-                ' example, -AUTO "Stormy.thm" gives "Stormy".
-                tmp = cmd.Substring(InStr(cmd, """"))
+                ' after it. With no quote (Mono keeps none around a name without spaces), the name
+                ' starts after the first space. For example, -AUTO "Stormy.thm" gives "Stormy".
+                tmp = cmd.Substring(If(InStr(cmd, """") > 0, InStr(cmd, """"), InStr(cmd, " ")))
                 If tmp.EndsWith("""") Then
                     tmp = tmp.Substring(0, Len(tmp) - 1)
                 End If

@@ -79,9 +79,10 @@ Public Class SubmitTests
     <Fact>
     Public Sub Auto_submits_the_named_theme_quietly_and_exits()
         Dim install As String = NewInstall()
-        Assert.Equal(0, RunProgram("-AUTO ""Stormy Weather.thm"""))
+        File.Copy(install & "Themes/Stormy Weather.thm", install & "Themes/Storm.thm")
+        Assert.Equal(0, RunProgram("-AUTO ""Storm.thm"""))
         Assert.True(Same(install & "../fs9/Texture/cirrus_few.bmp", install & "Textures/Clouds/Cirrus Clouds/FEW/Bright Few/cirrus_few.bmp"))
-        Assert.Contains("CurrentTheme = ""Stormy Weather""", File.ReadAllLines(install & "JALVOTRO.ini"))
+        Assert.Contains("CurrentTheme = ""Storm""", File.ReadAllLines(install & "JALVOTRO.ini"))
         Assert.Equal(File.ReadAllLines(install & "Themes/Stormy Weather.thm"), File.ReadAllLines(install & "Themes/Last Auto Submit.thm"))
     End Sub
 
