@@ -396,14 +396,15 @@ Partial Public Class Form_Main
             Do While SelectionList(ThemeGroupIndex, totalrandom) <> ""
                 totalrandom = totalrandom + 1
             Loop
-            ' Random.Next excludes its upper bound, so the draw covers columns 1 to totalrandom.
-            SelectionNames(ThemeGroupIndex) = SelectionList(ThemeGroupIndex, Randomnumber.Next(1, totalrandom + 1))
+            ' Random.Next excludes its upper bound, so the draw covers columns 1 to totalrandom - 1,
+            ' the filled ones.
+            SelectionNames(ThemeGroupIndex) = SelectionList(ThemeGroupIndex, Randomnumber.Next(1, totalrandom))
             randomcount = 0
             ' Redraws while the result is "Random" itself or filterlist_check returns True for it.
             ' The cap of 100 tries stops the loop from running forever when every item is
             ' filtered.
             Do While (SelectionNames(ThemeGroupIndex) = "Random" Or filterlist_check(ThemeGroupIndex, SelectionNames(ThemeGroupIndex))) And randomcount < 100
-                SelectionNames(ThemeGroupIndex) = SelectionList(ThemeGroupIndex, Randomnumber.Next(1, totalrandom + 1))
+                SelectionNames(ThemeGroupIndex) = SelectionList(ThemeGroupIndex, Randomnumber.Next(1, totalrandom))
                 randomcount = randomcount + 1
             Loop
             'if searching random without success, change to first item
