@@ -65,7 +65,7 @@ End Module
 ''' <summary>
 ''' Answers the program's message boxes while a test runs and keeps their texts, and answers its
 ''' file dialogs with the paths queued in Files; either would otherwise wait for a click that never
-''' comes. It reads the text from Mono's own box form.
+''' comes; a folder dialog it cancels. It reads the text from Mono's own box form.
 ''' </summary>
 Friend Class Messages
     Implements IDisposable
@@ -77,12 +77,15 @@ Friend Class Messages
         For Each box As Form In Application.OpenForms.Cast(Of Form).ToArray()
             Dim text As Reflection.FieldInfo = box.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             Dim ok As Button = Descendants(box).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+            Dim cancel As Button = Descendants(box).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Cancel")
             If text IsNot Nothing Then
                 Texts.Add(CStr(text.GetValue(box)))
                 box.Close()
             ElseIf ok IsNot Nothing AndAlso Files.Count > 0 AndAlso box.GetType.Assembly Is GetType(Form).Assembly Then
                 Descendants(box).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Files.Dequeue()
                 ok.PerformClick()
+            ElseIf ok Is Nothing AndAlso cancel IsNot Nothing AndAlso box.GetType.Assembly Is GetType(Form).Assembly Then
+                cancel.PerformClick()
             End If
         Next
     End Sub

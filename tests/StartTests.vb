@@ -16,6 +16,18 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Start_without_FS9_and_its_folder_dialog_cancelled_still_loads_the_theme()
+        Dim install As String = NewInstall(True)
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\\Microsoft\\Microsoft Games\\Flight Simulator\\9.0")
+        Using box As New Messages, f As Form_Main = ShownForm()
+            Assert.StartsWith("Your FS9 Folder was not found", box.Texts(0))
+            Assert.DoesNotContain(box.Texts, Function(t) t.StartsWith("Error reading"))
+            Assert.Equal("Fair Weather", f.lblSelectionName.Text)
+            Assert.Contains("FS9Folder = """"", File.ReadAllText(install & "JALVOTRO.ini"))
+        End Using
+    End Sub
+
     Private Shared Function Row(ByVal list(,) As String, ByVal i As Integer) As String()
         Dim items As New List(Of String)
         For j As Integer = 0 To 500
