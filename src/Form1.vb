@@ -608,12 +608,8 @@ Public Class Form1
             Loop
             height = height + 1
         Loop
-        ' Mirrors the merged image left to right. The preview and the 512x512 save both use this
-        ' flipped bitmap. The 256, 128 and 64 saves in BtnSave_Click rebuild from bmpMap and
-        ' bmplarge and do not flip.
-        ' Under Mono a bitmap that a Graphics has drawn on is not flipped; a copy is.
-        bmp512 = bmp512.Clone()
-        bmp512.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        ' The preview and the 512x512 save use this bitmap as it is, the same way round as the
+        ' 256, 128 and 64 saves that BtnSave_Click rebuilds from bmpMap and bmplarge.
         Picture512.Image = bmp512
         Picture512.BackColor = Color.Transparent
         Dim g1 As Graphics = Graphics.FromImage(bmpMap)

@@ -31,9 +31,9 @@ Public Class CloudMapTests
             Assert.True(f.BtnSave.Enabled)
             Dim combined As Bitmap = f.Picture512.Image
             Assert.Equal(New Size(512, 512), combined.Size)
-            ' Mirrored left to right: stratus at the top but for its right quarter, then whisp, then
-            ' whisp on the right half and solid on the left, then solid.
-            For Each probe As Integer() In {New Integer() {300, 60, 200}, New Integer() {60, 60, 230}, New Integer() {300, 190, 90}, New Integer() {400, 320, 90}, New Integer() {100, 320, 230}, New Integer() {300, 450, 230}}
+            ' Stratus at the top but for its right quarter, then whisp, then whisp on the left half
+            ' and solid on the right, then solid.
+            For Each probe As Integer() In {New Integer() {60, 60, 200}, New Integer() {450, 60, 230}, New Integer() {300, 190, 90}, New Integer() {100, 320, 90}, New Integer() {400, 320, 230}, New Integer() {300, 450, 230}}
                 ' The colour comes back through premultiplied alpha, a few steps off.
                 Dim p As Color = combined.GetPixel(probe(0), probe(1))
                 Assert.Equal(probe(2), CInt(p.A))
