@@ -41,6 +41,7 @@ Partial Public Class Form_Main
 
         ' A missing Install_Path value leaves this Nothing, which is caught below.
         ASv6_Installpath = CStr(registryKey.GetValue("Install_Path"))
+        registryKey.Close()
 
         If ASv6_Installpath Is Nothing Then
             MsgBox("Cannot Find ASv6...  Wx-Influenced selections are disabled...")
@@ -70,7 +71,7 @@ Partial Public Class Form_Main
                     ' InStr is 1-based, so subtracting 1 cuts just before "]". A header without
                     ' "]" makes the length -1 and throws.
                     strCurrentSelection = strCurrentSelection.Substring(0, InStr(strCurrentSelection, "]") - 1)
-                Else
+                ElseIf InStr(CurrentLine, "=") > 0 Then
                     TestLine = CurrentLine.Substring(0, InStr(CurrentLine, "=") - 1)
                     ' Example: "WindSpeed = 12" has "=" at position 11. The key becomes "WindSpeed
                     ' " and the value " 12", and one space is then trimmed from each.
@@ -136,7 +137,7 @@ Partial Public Class Form_Main
                     ' Each [CONDITION] header opens a new slot starting at 1. Keys before the
                     ' first header go to slot 0, and more than 500 conditions overflow the arrays.
                     If UCase(CurrentSection) = "CONDITION" Then ConditionNumber += 1
-                Else
+                ElseIf InStr(CurrentLine, "=") > 0 Then
                     TestLine = CurrentLine.Substring(0, InStr(CurrentLine, "=") - 1)
                     ItemString = CurrentLine.Substring(InStr(CurrentLine, "="), Len(CurrentLine) - InStr(CurrentLine, "="))
                     If TestLine.EndsWith(" ") Then TestLine = TestLine.Substring(0, Len(TestLine) - 1)
@@ -200,6 +201,8 @@ Partial Public Class Form_Main
             wordCount = 0
             Do While Len(thisValue) > 0
                 wordCount = wordCount + 1
+                ' A zero or non-numeric entry points at slot 0, not at the last item's condition.
+                arrayNumbers(wordCount) = 0
 
                 If InStr(thisValue, ",") <> 0 Then
                     Value = thisValue.Substring(0, InStr(thisValue, ",") - 1)
