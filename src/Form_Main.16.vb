@@ -316,6 +316,7 @@ Partial Public Class Form_Main
             key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\Microsoft\\Windows\CurrentVersion\Explorer\Shell Folders")
             If Not key Is Nothing Then
                 oldconfigfile = CType(key.GetValue("AppData"), String)
+                key.Close()
                 If oldconfigfile IsNot Nothing Then
                     ' A trailing backslash is added so the relative path appended below forms a
                     ' valid file path.
@@ -347,9 +348,8 @@ Partial Public Class Form_Main
                             ' Reads on until the next line starting with "[", which ends the
                             ' section holding DISPLAY.Device. Each RenderToTexture=0 found there
                             ' disables DXT3 and clears oDXT3Option at once, not only on save.
-                            ' Reaching end of file before another header makes LineInput throw,
-                            ' and the Catch below takes that.
-                            Do While Not tempstring.StartsWith("[")
+                            ' The end of the file also ends the section.
+                            Do While Not tempstring.StartsWith("[") And Not EOF(bytefilenum)
                                 tempstring = LineInput(bytefilenum)
 
                                 If InStr(tempstring, "RenderToTexture=0") > 0 Then
