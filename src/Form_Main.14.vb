@@ -41,6 +41,7 @@ Partial Public Class Form_Main
         btx = New Bitmap(300, 216)
         bg = Graphics.FromImage(btx)
         bg.DrawImage(img, 0, 0, 300, 216)
+        bg.Dispose()
         Me.PictureBox2.Image = btx
         ' The shown screenshot is already on disk, so OK must not save it again until the user
         ' picks a new one.
@@ -66,6 +67,8 @@ Partial Public Class Form_Main
             gfxRaised.InterpolationMode = InterpolationMode.HighQualityBilinear
             gfxRaised.DrawImage(tb1, 0, 0, 300, 216)
             ' Only the scaled copy is kept; the loaded source image is released.
+            gfxOblique.Dispose()
+            gfxRaised.Dispose()
             tb1.Dispose()
             Me.PictureBox2.Image = tb2
             ssupdated = True
@@ -93,6 +96,8 @@ Partial Public Class Form_Main
                 ' draw. For a 1000x800 clipboard image it starts at (20,40) with size 980x760.
                 irec2 = New Rectangle(CInt(tb1.Size.Width * 0.02), CInt(tb1.Size.Height * 0.05), CInt(tb1.Size.Width * 0.98), CInt(tb1.Size.Height * 0.95))
                 gfxRaised.DrawImage(tb1, irec, irec2, GraphicsUnit.Pixel)
+                gfxOblique.Dispose()
+                gfxRaised.Dispose()
                 tb1.Dispose()
                 Me.PictureBox2.Image = tb2
                 ssupdated = True
@@ -376,7 +381,7 @@ Partial Public Class Form_Main
         ' pass through unchanged.
         Do While Not EOF(fnum)
             printit = True
-            tempstr = LineInput(1)
+            tempstr = LineInput(fnum)
             If Len(tempstr) > 3 And Not tempstr.StartsWith("/") And Not tempstr.StartsWith("[") Then
                 i = CInt(Val(tempstr.Substring(0, InStr(tempstr, ",") - 1)))
                 tmpval = tempstr.Substring(InStr(tempstr, ","))
@@ -397,7 +402,7 @@ Partial Public Class Form_Main
         Kill(Installation_Path & "filter.lst")
         fnum = FreeFile()
         FileOpen(fnum, Installation_Path & "filter.lst", OpenMode.Output)
-        For i = 0 To tmpcount
+        For i = 0 To tmpcount - 1
             PrintLine(fnum, tmplist(i))
         Next
         tnum = fnum
