@@ -222,8 +222,8 @@ Partial Public Class Form_Main
         End If
 
         ' Radio buttons tt0 to tt4 map to slots 0 to 4. Only slot 0 also becomes CurrentThemeName.
-        If tt0.Checked = True Then
-            If Save_Theme(TextBox2.Text, 0) Then save_complete(TextBox2.Text, 0)
+        If tt0.Checked = True AndAlso Save_Theme(TextBox2.Text, 0) Then
+            save_complete(TextBox2.Text, 0)
             CurrentThemeName = TextBox2.Text
         End If
         If tt1.Checked = True Then If Save_Theme(TextBox2.Text, 1) Then save_complete(TextBox2.Text, 1)
@@ -512,7 +512,7 @@ Partial Public Class Form_Main
 
             ' ThemeGroupIndex is reset only when the group slides in and the index is above 4.
             If ThemeGroupIndex > 4 Then
-                ThemeGroupIndex = 1
+                ThemeGroupIndex = 0
             End If
         End If
         Preview_Refresh()
@@ -591,7 +591,7 @@ Partial Public Class Form_Main
         infoform.Label1.Text = "Please wait while your original pre-JALVOTRO FS9 Texture folder is restored..."
         infoform.Refresh()
         restore_original_textures()
-        infoform.Hide()
+        infoform.Close()
     End Sub
     Public Sub update_currenttheme()
         Dim asgini As Integer

@@ -329,9 +329,9 @@ Partial Public Class Form_Main
             Loop
             btn_pos.X = 200
             ThemeGroup.Location = btn_pos
-			' An index above 4 left by the Detail or Browse view becomes 1 on return to the group
-			' view.
-			If ThemeGroupIndex > 4 Then ThemeGroupIndex = 1
+			' An index above 4 left by the Detail or Browse view becomes 0 on return to the group
+			' view, as on the Detail path.
+			If ThemeGroupIndex > 4 Then ThemeGroupIndex = 0
 			Preview_Refresh()
 			
 		End If
