@@ -46,8 +46,8 @@ Partial Public Class Form_Main
                 Kill(strThemeFileName)  'Delete the old texture theme file
             End If
             ' File number 1 is fixed, so no other file may hold that number while saving. Any
-            ' failure between here and the close goes to the Catch, which shows the message and
-            ' returns False.
+            ' failure between here and the close goes to the Catch, which closes the file, shows
+            ' the message and returns False.
             FileOpen(1, strThemeFileName, OpenMode.Output)
             Select Case themetype
                 ' A full theme writes all 19 sub-categories, indices 5 to 23. It uses the same
@@ -348,6 +348,7 @@ Partial Public Class Form_Main
             FileClose(1)
             value = True
         Catch exp As Exception
+            FileClose(1)
             MsgBox("Error Saving Theme File: " & strThemeFileName & "..." & exp.Message)
             Exit Function
         End Try
