@@ -154,6 +154,7 @@ Partial Public Class Form_Main
                     g.DrawImage(tbitmap, 0, 0, 300, 216)
                     PictureBox1.Image = tb
                     tbitmap.Dispose()
+                    g.Dispose()
                 Catch
                     Dim tbitmap As Bitmap
                     tbitmap = New Bitmap(drawing_path(Installation_Path + "UI_Resources\noshot.bmp"))
@@ -178,6 +179,7 @@ Partial Public Class Form_Main
             ts = New Bitmap(300, 216)
             gsave = Graphics.FromImage(ts)
             gsave.DrawImage(tb2, 0, 0, 300, 216)
+            gsave.Dispose()
             tb2save = ts
 
             ' The mask must be at least 300x216, or GetPixel throws inside the loop.
@@ -228,6 +230,7 @@ Partial Public Class Form_Main
                     g.DrawImage(ssbmp, 0, 0, 75, 75)
                     previewimg = tb
                     ssbmp.Dispose()
+                    g.Dispose()
                 Else
                     If Dir(jpgname) = "" Then
                         ssbmp = New Bitmap(drawing_path(smallname))
@@ -239,6 +242,7 @@ Partial Public Class Form_Main
                     g.DrawImage(ssbmp, 0, 0, 75, 75)
                     previewimg = tb
                     ssbmp.Dispose()
+                    g.Dispose()
                 End If
             Catch eIV As Exception
                 Try
@@ -252,6 +256,7 @@ Partial Public Class Form_Main
                     g2.DrawImage(tbitmap, 0, 0, 75, 75)
                     previewimg = tb2
                     tbitmap.Dispose()
+                    g2.Dispose()
 
                 Catch
                     Dim tbitmap As Bitmap
@@ -263,6 +268,7 @@ Partial Public Class Form_Main
                     g3.DrawImage(tbitmap, 0, 0, 75, 75)
                     previewimg = tb3
                     tbitmap.Dispose()
+                    g3.Dispose()
                 End Try
 
             End Try

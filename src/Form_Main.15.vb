@@ -116,6 +116,7 @@ Partial Public Class Form_Main
                 ' Every mip takes its colour from the first source image only, and the composite
                 ' supplies just the alpha.
                 grfx.DrawImage(texsource, 0, 0, bitmaparray(loopcounter).Size.Width, bitmaparray(loopcounter).Size.Height)
+                grfx.Dispose()
                 ' basepow2 starts at 1024 and halves before use, so pass n works at 1024 / 2^n
                 ' pixels, matching bitmaparray(n): 512 on the first pass, 1 on the tenth.
                 basepow2 = basepow2 / 2
@@ -123,6 +124,7 @@ Partial Public Class Form_Main
                 Dim graphics_object2 As Graphics = Graphics.FromImage(bmptoDXT3)
                 graphics_object2.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBilinear
                 graphics_object2.DrawImage(fourthbmp2, 0, 0, basepow2, basepow2)
+                graphics_object2.Dispose()
                 'Break the half bitmap into the 4 bytes for each pixel color and save them
                 Dim thealpha(basepow2, basepow2) As Byte
                 Dim thered(basepow2, basepow2) As Byte
@@ -167,6 +169,7 @@ Partial Public Class Form_Main
                 Else
                     bitmaparray(loopcounter).Save(drawing_path(Installation_Path & "Work\mip" & loopcounter.ToString("d") & ".bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
                 End If
+                bmptoDXT3.Dispose()
                 loopcounter += 1
             End While
 

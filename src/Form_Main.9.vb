@@ -124,6 +124,7 @@ Partial Public Class Form_Main
 
         ' The large preview frame and the Properties and Select buttons appear only while the
         ' detail or browse panel is open; otherwise this panel acts as Quick Select.
+        If preview_picture.Image IsNot Nothing Then preview_picture.Image.Dispose()
         If DetailBox.Visible = True Or BrowseBox.Visible = True Then
             lblPreviewCap.Text = "Preview"
             preview_picture.Image = System.Drawing.Image.FromFile(drawing_path(Installation_Path & "UI_Resources\preview_larger.png"))
