@@ -582,8 +582,8 @@ Partial Public Class Form_Main
                     End If
                 End If
                 'OK, set the location based upon the path that was selected and validate it's ending character as it's set in an ini file...
-                ' A cancelled dialog leaves tmp2 as Nothing, which stores an empty folder, so the
-                ' next start asks again.
+                ' With no registry path, a cancelled dialog leaves tmp2 as Nothing. That stores an
+                ' empty folder, so the next start asks again.
                 If tmp2 Is Nothing OrElse tmp2.EndsWith("\") Then
                 Else
                     tmp2 = tmp2 & "\"
