@@ -32,10 +32,9 @@ Public Class Form1
     Dim x_access As Integer, y_access As Integer, ObjType As Short
     Dim xdummy_access As Integer, ydummy_access As Integer
     ''' <summary>
-    ''' Wired to Picture512 despite its name. It stores the press point in both coordinate pairs and
-    ''' sets flag.
+    ''' Stores the press point in both coordinate pairs and sets flag.
     ''' </summary>
-    Private Sub PictureMap_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Picture512.MouseDown
+    Private Sub Picture512_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Picture512.MouseDown
         flag = True
         x_access = e.X
         y_access = e.Y

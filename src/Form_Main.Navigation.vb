@@ -211,14 +211,14 @@ Partial Public Class Form_Main
 		
 	End Sub
 	
-	Private Sub PictureBox4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bp3.Click
+	Private Sub bp3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bp3.Click
 		' Stores the label's text as the current group's pick and sets groupspec.
 		SelectionNames(ThemeGroupIndex) = bn3.Text
 		groupspec = True
 		Preview_Refresh()
 	End Sub
 	
-	Private Sub Label6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblCat7.Click
+	Private Sub lblCat7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblCat7.Click
 		
 	End Sub
 	
@@ -341,11 +341,11 @@ Partial Public Class Form_Main
 		
 	End Sub
 	
-	Private Sub Button8_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bb5.Click
+	Private Sub bb5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bb5.Click
 		browse_from_selection(5)
 	End Sub
 	
-	Private Sub Button96_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bl5.Click
+	Private Sub bl5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles bl5.Click
 		preview_from_selection(5)
 	End Sub
 	

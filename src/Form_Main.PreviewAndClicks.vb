@@ -354,91 +354,91 @@ Partial Public Class Form_Main
         End If
     End Sub
 
-    Private Sub Button98_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl0.Click
+    Private Sub bl0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl0.Click
         preview_from_selection(0)
     End Sub
 
-    Private Sub Button97_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl1.Click
+    Private Sub bl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl1.Click
         preview_from_selection(1)
     End Sub
 
-    Private Sub Button88_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl3.Click
+    Private Sub bl3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl3.Click
         preview_from_selection(3)
     End Sub
 
-    Private Sub Button83_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl4.Click
+    Private Sub bl4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl4.Click
         preview_from_selection(4)
     End Sub
 
-    Private Sub Button95_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl6.Click
+    Private Sub bl6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl6.Click
         preview_from_selection(6)
     End Sub
 
-    Private Sub Button94_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl7.Click
+    Private Sub bl7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl7.Click
         preview_from_selection(7)
     End Sub
 
-    Private Sub Button93_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl8.Click
+    Private Sub bl8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl8.Click
         preview_from_selection(8)
     End Sub
 
-    Private Sub Button92_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl9.Click
+    Private Sub bl9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl9.Click
         preview_from_selection(9)
     End Sub
 
-    Private Sub Button91_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl10.Click
+    Private Sub bl10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl10.Click
         preview_from_selection(10)
     End Sub
 
-    Private Sub Button90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl11.Click
+    Private Sub bl11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl11.Click
         preview_from_selection(11)
     End Sub
 
-    Private Sub Button89_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl12.Click
+    Private Sub bl12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl12.Click
         preview_from_selection(12)
     End Sub
 
-    Private Sub Button87_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl13.Click
+    Private Sub bl13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl13.Click
         preview_from_selection(13)
     End Sub
 
-    Private Sub Button86_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl14.Click
+    Private Sub bl14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl14.Click
         preview_from_selection(14)
     End Sub
 
-    Private Sub Button85_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl15.Click
+    Private Sub bl15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl15.Click
         preview_from_selection(15)
     End Sub
 
-    Private Sub Button84_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl16.Click
+    Private Sub bl16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl16.Click
         preview_from_selection(16)
     End Sub
 
-    Private Sub Button82_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl17.Click
+    Private Sub bl17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl17.Click
         preview_from_selection(17)
     End Sub
 
-    Private Sub Button81_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl18.Click
+    Private Sub bl18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl18.Click
         preview_from_selection(18)
     End Sub
 
-    Private Sub Button80_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl19.Click
+    Private Sub bl19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl19.Click
         preview_from_selection(19)
     End Sub
 
-    Private Sub Button79_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl20.Click
+    Private Sub bl20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl20.Click
         preview_from_selection(20)
     End Sub
 
-    Private Sub Button78_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl21.Click
+    Private Sub bl21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl21.Click
         preview_from_selection(21)
     End Sub
 
-    Private Sub Button77_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl22.Click
+    Private Sub bl22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl22.Click
         preview_from_selection(22)
     End Sub
 
-    Private Sub Button76_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl23.Click
+    Private Sub bl23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl23.Click
         preview_from_selection(23)
     End Sub
 
@@ -574,98 +574,98 @@ Partial Public Class Form_Main
         Browser_Refresh()
     End Sub
 
-    Private Sub Button106_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb0.Click
+    Private Sub bb0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb0.Click
         browse_from_selection(0)
     End Sub
-    Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb1.Click
+    Private Sub bb1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb1.Click
         browse_from_selection(1)
     End Sub
 
-    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb3.Click
+    Private Sub bb3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb3.Click
         browse_from_selection(3)
     End Sub
 
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb13.Click
+    Private Sub bb13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb13.Click
         browse_from_selection(13)
     End Sub
 
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb4.Click
+    Private Sub bb4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb4.Click
         browse_from_selection(4)
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb6.Click
+    Private Sub bb6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb6.Click
         browse_from_selection(6)
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb7.Click
+    Private Sub bb7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb7.Click
         browse_from_selection(7)
     End Sub
 
-    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb8.Click
+    Private Sub bb8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb8.Click
         browse_from_selection(8)
     End Sub
 
-    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb9.Click
+    Private Sub bb9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb9.Click
         browse_from_selection(9)
     End Sub
 
-    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb10.Click
+    Private Sub bb10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb10.Click
         browse_from_selection(10)
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb11.Click
+    Private Sub bb11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb11.Click
         browse_from_selection(11)
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb12.Click
+    Private Sub bb12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb12.Click
         browse_from_selection(12)
     End Sub
 
-    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb14.Click
+    Private Sub bb14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb14.Click
         browse_from_selection(14)
     End Sub
 
-    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb15.Click
+    Private Sub bb15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb15.Click
         browse_from_selection(15)
     End Sub
 
-    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb16.Click
+    Private Sub bb16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb16.Click
         browse_from_selection(16)
     End Sub
 
-    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb17.Click
+    Private Sub bb17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb17.Click
         browse_from_selection(17)
     End Sub
 
-    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb18.Click
+    Private Sub bb18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb18.Click
         browse_from_selection(18)
     End Sub
 
-    Private Sub Button25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb19.Click
+    Private Sub bb19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb19.Click
         browse_from_selection(19)
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb20.Click
+    Private Sub bb20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb20.Click
         browse_from_selection(20)
     End Sub
 
-    Private Sub Button27_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb21.Click
+    Private Sub bb21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb21.Click
         browse_from_selection(21)
     End Sub
 
-    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb22.Click
+    Private Sub bb22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb22.Click
         browse_from_selection(22)
     End Sub
 
-    Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb23.Click
+    Private Sub bb23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb23.Click
         browse_from_selection(23)
     End Sub
 
-    Private Sub Button102_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb2.Click
+    Private Sub bb2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bb2.Click
         browse_from_selection(2)
     End Sub
 
-    Private Sub Button99_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl2.Click
+    Private Sub bl2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bl2.Click
         preview_from_selection(2)
     End Sub
 

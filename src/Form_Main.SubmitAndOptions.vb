@@ -455,7 +455,7 @@ Partial Public Class Form_Main
     Private Sub ib_leftarrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ib_leftarrow.Click
         preview_dec()
     End Sub
-    Private Sub ib_righttarrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ib_rightarrow.Click
+    Private Sub ib_rightarrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ib_rightarrow.Click
         preview_inc()
     End Sub
     Private Sub ib_leftarrowsmall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ib_leftarrowsmall.Click
