@@ -53,15 +53,15 @@ Partial Public Class Form_Main
             Dim fourthbmp2 As New Bitmap(512, 512) 'this is the layer the texture images are combined in, used for the cumulus layer
             Dim fifthbmp2 As New Bitmap(512, 512)
             Dim evenlayer As New Bitmap(512, 512, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
-            Dim graphics_objectDER6 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(mybmp2)
+            Dim graphics_object21 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(mybmp2)
             'These 4 lines below load the 4 texture images into the texture files and copy them to the layer object.
-            graphics_objectDER6.DrawImage(texsource, 0, 0, 512, 512)
+            graphics_object21.DrawImage(texsource, 0, 0, 512, 512)
             Dim graphics_object22 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(twobmp2)
             Dim graphics_object23 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(threebmp2)
-            Dim graphics_objectDER98 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(fifthbmp2)
+            Dim graphics_object25 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(fifthbmp2)
             graphics_object22.DrawImage(texsource1, 0, 0, 512, 512)
             graphics_object23.DrawImage(texsource2, 0, 0, 512, 512)
-            graphics_objectDER98.DrawImage(texsource3, 0, 0, 512, 512)
+            graphics_object25.DrawImage(texsource3, 0, 0, 512, 512)
             Dim graphics_object24 As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(fourthbmp2)
             'The 4 lines below determine the rectangle with and height then the area of the bitmap each layer covers , then the area of the texture image we are going to display in that quadrant.
             'And we draw the section of texture image into the quadrant of the transparency bitmap
@@ -327,9 +327,9 @@ Partial Public Class Form_Main
                 End If
                 ' An upper bound of MipPicSize - 1 gives exactly MipPicSize bytes, and FileGet
                 ' fills the whole array.
-                Dim templePicBuff(MipPicSize - 1) As Byte
-                FileGet(inputmip, templePicBuff, fileoffset)
-                FilePut(filenumber, templePicBuff, fileoffset2)
+                Dim tempPicBuff(MipPicSize - 1) As Byte
+                FileGet(inputmip, tempPicBuff, fileoffset)
+                FilePut(filenumber, tempPicBuff, fileoffset2)
                 FileClose(inputmip)
                 fileoffset2 = fileoffset2 + MipPicSize
             Next

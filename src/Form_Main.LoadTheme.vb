@@ -164,12 +164,12 @@ Partial Public Class Form_Main
             lbl_backtobrowse.Visible = True
 
             ThemeGroup.Location = ThemeGroup.Location
-            Dim spoofsize As System.Drawing.Size
-            spoofsize.Width = 10
-            spoofsize.Height = 10
+            Dim growsize As System.Drawing.Size
+            growsize.Width = 10
+            growsize.Height = 10
             Dim realsize As System.Drawing.Size
             realsize = proppanel.Size
-            ThemeGroup.Size = spoofsize
+            ThemeGroup.Size = growsize
             ThemeGroup.Visible = True
             ThemeGroup.BringToFront()
             ThemeGroup.Refresh()
@@ -180,9 +180,9 @@ Partial Public Class Form_Main
             ' The test comes first, so a proppanel with a side of 16 pixels or less skips the
             ' growth.
             Do Until ThemeGroup.Size.Height >= realsize.Height * 0.6 Or ThemeGroup.Size.Width >= realsize.Width * 0.6
-                spoofsize.Width = spoofsize.Width * 1.4
-                spoofsize.Height = spoofsize.Height * 1.4
-                ThemeGroup.Size = spoofsize
+                growsize.Width = growsize.Width * 1.4
+                growsize.Height = growsize.Height * 1.4
+                ThemeGroup.Size = growsize
                 ThemeGroup.Refresh()
             Loop
             ThemeGroup.Size = realsize

@@ -413,7 +413,7 @@ Partial Public Class Form_Main
 
         AutoSelect = False
 
-        Dim hidden2 As Drawing.Point
+        Dim grouppos As Drawing.Point
         Dim actualsize_B As Drawing.Size
         Dim shrinksize As Drawing.Size
         Dim temp3 As Drawing.Point
@@ -496,19 +496,19 @@ Partial Public Class Form_Main
             DetailBox.Size = actualsize_B
         End If
 
-        hidden2.Y = ThemeGroup.Location.Y
-        hidden2.X = ThemeGroup.Location.X
-        If hidden2.X < 40 Then
+        grouppos.Y = ThemeGroup.Location.Y
+        grouppos.X = ThemeGroup.Location.X
+        If grouppos.X < 40 Then
             ' Slides right by a factor of 1.4 per frame until the next step would reach 200, then
             ' snaps to 200. From X = 20 the steps are 28, 39, 55, 77, 108, 151, and then 200.
             Do While (ThemeGroup.Location.X * 1.4 < 200)
                 temp3 = ThemeGroup.Location
-                hidden2.X = temp3.X * 1.4
-                ThemeGroup.Location = hidden2
+                grouppos.X = temp3.X * 1.4
+                ThemeGroup.Location = grouppos
                 ThemeGroup.Refresh()
             Loop
-            hidden2.X = 200
-            ThemeGroup.Location = hidden2
+            grouppos.X = 200
+            ThemeGroup.Location = grouppos
 
             ' ThemeGroupIndex is reset only when the group slides in and the index is above 4.
             If ThemeGroupIndex > 4 Then
@@ -618,11 +618,11 @@ Partial Public Class Form_Main
         ' Output mode truncates the file, so only the lines kept above survive.
         FileOpen(asgini, Me.Installation_Path & "JALVOTRO.ini", OpenMode.Output)
 
-        Dim threzz As Integer
+        Dim linenum As Integer
 
 
-        For threzz = 1 To asgini_number
-            PrintLine(asgini, asgini_string(threzz))
+        For linenum = 1 To asgini_number
+            PrintLine(asgini, asgini_string(linenum))
         Next
 
         ' The theme line is always written last, in the form CurrentTheme = "name".

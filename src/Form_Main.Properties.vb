@@ -185,7 +185,7 @@ Partial Public Class Form_Main
     Private Sub Button109_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button109.Click
         Dim fname As String
         Dim tname As String
-        Dim IPN1 As String
+        Dim targpath3 As String
         Dim srcpath As String
         Dim srcpathoff As String
         Dim targpath As String
@@ -217,7 +217,7 @@ Partial Public Class Form_Main
                 'make the targpath name
                 targpath1 = fetch_folder("ITEM", TextBox1.Text, ThemeGroupIndex)
                 targpath2 = fetch_folder("ITEMPART1", TextBox1.Text, ThemeGroupIndex)
-                IPN1 = fetch_folder("ITEMPART2", TextBox1.Text, ThemeGroupIndex)
+                targpath3 = fetch_folder("ITEMPART2", TextBox1.Text, ThemeGroupIndex)
                 Select Case ThemeGroupIndex
                     Case 0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12
 
@@ -258,11 +258,11 @@ Partial Public Class Form_Main
                         If Dir(targpath2, FileAttribute.Directory) = "" Then
                             MkDir(targpath2)
                         End If
-                        If Not Dir(IPN1, FileAttribute.Directory) = "" Then
+                        If Not Dir(targpath3, FileAttribute.Directory) = "" Then
                             MsgBox("Cannot rename... a target with the same new name already exists")
                             Exit Sub
                         End If
-                        Directory.Move(srcpathoff, IPN1)
+                        Directory.Move(srcpathoff, targpath3)
                         SelectionNames(ThemeGroupIndex) = TextBox1.Text
                         ActualSelections(ThemeGroupIndex) = TextBox1.Text
                         build_selection_list()
@@ -308,23 +308,23 @@ Partial Public Class Form_Main
                 End If
                 Dim ImgEncod() As ImageCodecInfo
                 ImgEncod = ImageCodecInfo.GetImageEncoders()
-                Dim enocdeinfo As ImageCodecInfo
+                Dim encodeinfo As ImageCodecInfo
                 Dim Counter As Integer
                 ' Picks the JPEG encoder by MIME type so the quality parameter can be passed to
                 ' Save.
                 For Counter = 0 To ImgEncod.Length - 1
                     If (ImgEncod(Counter).MimeType = "image/jpeg") Then
-                        enocdeinfo = ImgEncod(Counter)
+                        encodeinfo = ImgEncod(Counter)
                         Exit For
                     End If
                 Next Counter
                 Dim EncoderParams As New EncoderParameters(1)
                 ' Quality 95 on a 0 to 100 scale.
-                Dim Paramm As New EncoderParameter(Encoder.Quality, 95L)
-                EncoderParams.Param(0) = Paramm
+                Dim QualityParam As New EncoderParameter(Encoder.Quality, 95L)
+                EncoderParams.Param(0) = QualityParam
                 ' The previewed image is saved as shown: 300x216 from a file or prop_action,
                 ' 300x225 from the clipboard.
-                Me.PictureBox2.Image.Save(drawing_path(tname), enocdeinfo, EncoderParams)
+                Me.PictureBox2.Image.Save(drawing_path(tname), encodeinfo, EncoderParams)
             End If
             Preview_Refresh()
             Selection_Refresh()
@@ -336,7 +336,7 @@ Partial Public Class Form_Main
     End Sub
 
     Private Sub filterlist_add(ByVal index As Integer, ByVal name As String)
-        Dim sam As String
+        Dim filterline As String
         Dim fnum As Integer
         Dim tnum As Integer
 
@@ -351,8 +351,8 @@ Partial Public Class Form_Main
 
         FileOpen(fnum, Installation_Path & "filter.lst", OpenMode.Append)
         ' Each entry is one line of the form index,"name"; index 3 with name Foo gives 3,"Foo".
-        sam = index.ToString("d") & ",""" & name & """"
-        PrintLine(fnum, sam)
+        filterline = index.ToString("d") & ",""" & name & """"
+        PrintLine(fnum, filterline)
         tnum = fnum
         FileClose(tnum)
 
