@@ -1,6 +1,5 @@
 Option Explicit On 
 
-Imports MyStuff
 Imports MyDXT
 Imports System.Runtime.InteropServices
 

@@ -330,7 +330,7 @@ Partial Public Class Form_Main
         Dim preview_index As Integer
         ' The sender's TabIndex is read late-bound. Selection labels must have TabIndex 500 plus
         ' their group index, e.g. 513 for group 13.
-        preview_index = DirectCast(sender, Object).TabIndex
+        preview_index = sender.TabIndex
         preview_index = preview_index - 500
         ' Both mouse buttons act the same.
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
@@ -344,7 +344,7 @@ Partial Public Class Form_Main
     Private Sub handle_catclick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblCat13.MouseDown, lblCat11.MouseDown, lblCat10.MouseDown, lblCat9.MouseDown, lblCat8.MouseDown, lblCat7.MouseDown, lblCat6.MouseDown, lblCat5.MouseDown, lblCat4.MouseDown, lblCat3.MouseDown, lblCat2.MouseDown, lblCat12.MouseDown, lblCat0.MouseDown, lblCat1.MouseDown, lblCat23.MouseDown, lblCat21.MouseDown, lblCat22.MouseDown, lblCat20.MouseDown, lblCat19.MouseDown, lblCat18.MouseDown, lblCat17.MouseDown, lblCat16.MouseDown, lblCat15.MouseDown, lblCat14.MouseDown
         Dim browse_index As Integer
         ' Category labels use TabIndex 600 plus their group index, e.g. 607 for group 7.
-        browse_index = DirectCast(sender, Object).TabIndex
+        browse_index = sender.TabIndex
         browse_index = browse_index - 600
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
             browse_from_selection(browse_index)

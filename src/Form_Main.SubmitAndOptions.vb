@@ -17,7 +17,6 @@ Partial Public Class Form_Main
             Dim di As IO.DirectoryInfo
             Dim diar1() As IO.FileInfo
             Dim dra As IO.FileInfo
-            Dim i As Integer
             Dim s_TargetOpts As String
 
             ' The quick selection is applied only when the theme panel is showing and has moved
