@@ -648,9 +648,6 @@ Public Class myForms
 
 #Region "Forms References"
 
-    ''' <summary>
-    ''' Shared across the application and Nothing until assigned.
-    ''' </summary>
     Private Shared m_Form_Main As Form_Main
 
 

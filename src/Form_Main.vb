@@ -3,11 +3,6 @@ Imports Microsoft.Win32
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Friend makes these controls reachable from anywhere in the assembly. Because they are
-    ''' declared WithEvents, assigning a new control to one of these fields moves its Handles-bound
-    ''' handlers to the new control and detaches them from the old one.
-    ''' </summary>
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents lblSel5 As System.Windows.Forms.Label
     Friend WithEvents lblSel6 As System.Windows.Forms.Label
@@ -49,10 +44,6 @@ Partial Public Class Form_Main
     Friend WithEvents bp2 As System.Windows.Forms.PictureBox
     Friend WithEvents bp1 As System.Windows.Forms.PictureBox
     Friend WithEvents bn9 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' A ToolTip is a component, not a control. It is not placed on the form but attaches text to
-    ''' controls through SetToolTip.
-    ''' </summary>
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents bn8 As System.Windows.Forms.Label
     Friend WithEvents bn7 As System.Windows.Forms.Label
@@ -103,53 +94,20 @@ Partial Public Class Form_Main
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents bb8 As System.Windows.Forms.Button
 
-    ''' <summary>
-    ''' It is Public, so other classes can read and change it. Nothing on this form alone controls
-    ''' its value.
-    ''' </summary>
     Public holdnow As Boolean
-    ''' <summary>
-    ''' Point is a structure, so copies of this field are independent values. It starts at (0,0)
-    ''' before any assignment.
-    ''' </summary>
     Dim mouse_offset As Point
-    ''' <summary>
-    ''' The default is False, so any state that depends on this flag begins off.
-    ''' </summary>
     Dim dragging As Boolean
-    ''' <summary>
-    ''' These start as False, Nothing and 0 until they are assigned. Code that reads them before
-    ''' then sees those defaults, not the user's settings.
-    ''' </summary>
     Dim oDXT3Option As Boolean
     Dim oCloudResolution As Integer
-    ''' <summary>
-    ''' This is a Public String and is Nothing until set. The VB = operator treats Nothing and "" as
-    ''' equal, but String.Equals does not.
-    ''' </summary>
     Public ThemeSelectionName As String
-    ''' <summary>
-    ''' Both names share one As clause, so both are Integer; in VB.NET the type applies to every
-    ''' name in the list. Both start at 0.
-    ''' </summary>
     Dim CurrentPageNum, NumberofPages As Integer
     ''' <summary>
     ''' One entry for each of the nine browse slots, 1 to 9; slot 0 is not used.
     ''' </summary>
     Dim pageselection(9) As String ' current selections for each page
-    ''' <summary>
-    ''' The default is 0, so any loop bounded by this count does nothing until the count is set.
-    ''' </summary>
     Dim pageitemcount As Integer
-    ''' <summary>
-    ''' Both flags start False until assigned.
-    ''' </summary>
     Dim groupspec As Boolean
     Dim ssupdated As Boolean
-    ''' <summary>
-    ''' All three are Bitmap because they share one As clause. A Bitmap holds unmanaged GDI+
-    ''' resources that are released by Dispose or finalization, not by dropping the reference.
-    ''' </summary>
     Dim tb1, tb2, tb2save As Bitmap
 
 #Region " Windows Form Designer generated code "
@@ -157,17 +115,8 @@ Partial Public Class Form_Main
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Shared, so there is one slot for every Form_Main in the process. It starts as Nothing.
-    ''' Disposing the form does not clear this reference, so the field still points at a disposed
-    ''' form until it is reassigned.
-    ''' </summary>
     Private Shared m_vb6FormDefInstance As Form_Main
 
-    ''' <summary>
-    ''' Shared like the instance above and starts False. A single flag covers all Form_Main objects,
-    ''' not one per form.
-    ''' </summary>
     Private Shared m_InitializingDefInstance As Boolean
 
 #End Region
