@@ -1,8 +1,6 @@
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    'Declare Local arrays for Object Names, Selection Lists, and Actual Selections
-
     ''' <summary>
     ''' Writes the checked sub-categories of the chosen group to a .thm file. Returns True only when
     ''' the file was written and closed. Returns False when no box of the group is checked or when

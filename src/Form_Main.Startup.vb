@@ -6,17 +6,6 @@ Imports System.io
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    'FS9 Folder option...
-
-
-    'Installation path...
-
-    'For themes in selection datagrids...
-
-
-    'For selection lists...
-
-
     'Builds Theme listings...
     Overloads Sub build_selection_list()
         ' SelectionList rows are: 0 theme files, 1-4 the theme subfolders, 5-8 cloud textures,
@@ -713,11 +702,5 @@ Partial Public Class Form_Main
             MsgBox("Error reading JALVOTRO.INI..." & ex.Message)
         End Try
     End Sub
-
-
-#Region " Windows Form Designer generated code "
-
-
-#End Region
 
 End Class
