@@ -1,5 +1,4 @@
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Builds Work\Texture\cumulus01.bmp from the four selected images. Any exception ends the

@@ -4,7 +4,6 @@ Imports MyDXT
 Imports System.Runtime.InteropServices
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
 #Region "cleanup"
     Private Sub CheckBoxes_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) _

@@ -1,5 +1,4 @@
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents chkodxt As System.Windows.Forms.CheckBox
     Friend WithEvents ib_leftarrow As System.Windows.Forms.PictureBox

@@ -1,5 +1,4 @@
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
 #Region " Windows Form Designer generated code "
     Public Sub New()

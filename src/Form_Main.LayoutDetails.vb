@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 Partial Public Class Form_Main
-	Inherits System.Windows.Forms.Form
 	
 #Region "Windows Form Designer generated code "
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()

@@ -2,7 +2,6 @@ Imports System.Data.OleDb
 Imports Microsoft.Win32
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
 #Region "Windows Form Designer generated code "
 <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart5()

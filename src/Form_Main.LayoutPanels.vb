@@ -1,5 +1,4 @@
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart4()

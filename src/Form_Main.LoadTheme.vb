@@ -6,7 +6,6 @@ Imports System.Math
 Imports Microsoft.Win32
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Called to refresh the Browser and Preview screens whenever a new selection group or item is

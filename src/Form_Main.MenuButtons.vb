@@ -2,7 +2,6 @@ Imports System
 Imports System.IO
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
 #Region "SelectionList"
     Dim AutoSelect As Boolean

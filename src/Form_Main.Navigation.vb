@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class Form_Main
-	Inherits System.Windows.Forms.Form
 	Public Shared Sub MF_Test(ByVal formval As System.Windows.Forms.Form)
 		
 	End Sub

@@ -1,7 +1,5 @@
 Partial Public Class Form_Main
 
-    Inherits System.Windows.Forms.Form
-
     Private Sub fetch_preview_screenshot(ByVal imagenum As Integer, ByVal ActiveName As String, ByVal tgi As Integer)
         Dim smallname As String
         Dim bigname As String

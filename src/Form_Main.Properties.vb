@@ -7,7 +7,6 @@ Imports Microsoft.Win32
 
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     Private Sub prop_action()
         Dim img As Image

@@ -1,5 +1,4 @@
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Writes the checked sub-categories of the chosen group to a .thm file. Returns True only when

@@ -4,7 +4,6 @@ Imports VB = Microsoft.VisualBasic
 Imports System.io
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     'Builds Theme listings...
     Overloads Sub build_selection_list()

@@ -1,5 +1,4 @@
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     Private Sub submit_to_fs9(ByVal quietflag As Boolean)
 

@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     ''' <summary>
     ''' Picks an item for category index from JALVOTRO.igs whose conditions fit the current ActiveSky

@@ -1,7 +1,6 @@
 Imports Microsoft.Win32
 
 Partial Public Class Form_Main
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents lblSel5 As System.Windows.Forms.Label
