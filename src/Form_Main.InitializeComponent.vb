@@ -769,10 +769,10 @@ Partial Public Class Form_Main
         Me.lblSel23.Size = New System.Drawing.Size(144, 16)
         Me.lblSel23.TabIndex = 523
         Me.ToolTip1.SetToolTip(Me.lblSel23, "Click to preview this selection")
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
-        InitializeComponentPart5()
+        LayoutDetails()
+        LayoutCategories()
+        LayoutPanels()
+        LayoutMenu()
     End Sub
 
 #End Region

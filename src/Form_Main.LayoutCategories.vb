@@ -5,7 +5,7 @@ Partial Public Class Form_Main
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart3()
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub LayoutCategories()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Form_Main))
         '
         'bb14

@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class Form_Main
 	
 #Region "Windows Form Designer generated code "
-	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub LayoutDetails()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Form_Main))
         Me.chk17.Cursor = System.Windows.Forms.Cursors.Hand
         Me.chk17.ForeColor = System.Drawing.SystemColors.ControlText

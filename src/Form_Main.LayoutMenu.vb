@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Partial Public Class Form_Main
 
 #Region "Windows Form Designer generated code "
-<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart5()
+<System.Diagnostics.DebuggerStepThrough()> Private Sub LayoutMenu()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Form_Main))
         tt4.ForeColor = System.Drawing.Color.FromArgb(224, 224, 224)
         tt4.Location = New System.Drawing.Point(104, 216)

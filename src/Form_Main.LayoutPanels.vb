@@ -1,7 +1,7 @@
 Partial Public Class Form_Main
 
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponentPart4()
+    Private Sub LayoutPanels()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Form_Main))
         '
         'lblPreviewCap
