@@ -1,7 +1,6 @@
 Option Explicit On 
 
 Imports MyDXT
-Imports System.Runtime.InteropServices
 
 Partial Public Class Form_Main
 

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports Microsoft.Win32
-
 Partial Public Class Form_Main
 
 #Region "Windows Form Designer generated code "

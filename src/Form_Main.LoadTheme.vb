@@ -1,10 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Drawing.Drawing2D
-Imports System.Math
-Imports Microsoft.Win32
-
 Partial Public Class Form_Main
 
     ''' <summary>

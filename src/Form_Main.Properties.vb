@@ -1,9 +1,6 @@
 Imports System.IO
-Imports System.Drawing.Font
-Imports System.Drawing.Image
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Imaging
-Imports Microsoft.Win32
 
 
 Partial Public Class Form_Main

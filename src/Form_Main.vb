@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 Partial Public Class Form_Main
 
     Friend WithEvents Label25 As System.Windows.Forms.Label
