@@ -174,9 +174,9 @@ Partial Public Class Form_Main
 
             'Create and write file
             'Write Header to file
-            Dim mystring As bmclass.bms_new
-            mystring.bfType1 = 66
-            mystring.bfType2 = 77
+            Dim bmpheader As bmclass.bms_new
+            bmpheader.bfType1 = 66
+            bmpheader.bfType2 = 77
             Dim TotalMipPicSize As Integer
             Dim MipSize As Integer
             ' resoption must be 1 to 4 and picks the first mip kept (512, 256, 128 or 64 pixels).
@@ -228,45 +228,45 @@ Partial Public Class Form_Main
                 End If
                 TotalMipPicSize = TotalMipPicSize + sizeholder
             Next
-            ' 74 header bytes come before the pixel data: 54 for mystring and 20 for myt, matching
+            ' 74 header bytes come before the pixel data: 54 for bmpheader and 20 for fs70header, matching
             ' the FilePut positions 1, 55 and 75 below. With resoption 1 and DXT3 the data is
             ' 262144 + 65536 + 16384 + 4096 + 1024 + 256 + 64 + 16 = 349520 bytes.
-            mystring.bfSize = TotalMipPicSize + 74
-            mystring.bfOffSet = 74
-            mystring.biSize = 40
+            bmpheader.bfSize = TotalMipPicSize + 74
+            bmpheader.bfOffSet = 74
+            bmpheader.biSize = 40
             Select Case resoption
                 Case 1
-                    mystring.biWidth = 512
-                    mystring.biHeight = 512
+                    bmpheader.biWidth = 512
+                    bmpheader.biHeight = 512
                 Case 2
-                    mystring.biWidth = 256
-                    mystring.biHeight = 256
+                    bmpheader.biWidth = 256
+                    bmpheader.biHeight = 256
                 Case 3
-                    mystring.biWidth = 128
-                    mystring.biHeight = 128
+                    bmpheader.biWidth = 128
+                    bmpheader.biHeight = 128
                 Case 4
-                    mystring.biWidth = 64
-                    mystring.biHeight = 64
+                    bmpheader.biWidth = 64
+                    bmpheader.biHeight = 64
             End Select
-            mystring.biPlanes = 1
+            bmpheader.biPlanes = 1
             If dxt3option = True Then
-                mystring.biBitCount = 16
-                mystring.biCompression = 861165636
-                mystring.biSizeImage = mystring.bfSize - 74
+                bmpheader.biBitCount = 16
+                bmpheader.biCompression = 861165636
+                bmpheader.biSizeImage = bmpheader.bfSize - 74
             Else
-                mystring.biSizeImage = 16
-                mystring.biSizeImage = mystring.bfSize - 74
-                mystring.biBitCount = 32
+                bmpheader.biSizeImage = 16
+                bmpheader.biSizeImage = bmpheader.bfSize - 74
+                bmpheader.biBitCount = 32
             End If
 
-            Dim myt As bmclass.bms_FS70
-            myt.ID1 = 70
-            myt.ID2 = 83
-            myt.ID3 = 55
-            myt.ID4 = 48
-            myt.HeaderLength = 20
-            myt.imagesize = 1024
-            myt.Mipcount = ttlmp - 1
+            Dim fs70header As bmclass.bms_FS70
+            fs70header.ID1 = 70
+            fs70header.ID2 = 83
+            fs70header.ID3 = 55
+            fs70header.ID4 = 48
+            fs70header.HeaderLength = 20
+            fs70header.imagesize = 1024
+            fs70header.Mipcount = ttlmp - 1
             Dim fileoffset As Integer
             ' This is the 1-based position where pixel data starts in each temp mip file, past the
             ' first 128 bytes of a DXT3 file or the first 54 bytes of a plain bitmap.
@@ -288,8 +288,8 @@ Partial Public Class Form_Main
             FileOpen(filenumber, Installation_Path & "Work\Texture\cumulus01.bmp", OpenMode.Binary)
 
             'write the header info to the file number.
-            FilePut(filenumber, mystring, 1)
-            FilePut(filenumber, myt, 55)
+            FilePut(filenumber, bmpheader, 1)
+            FilePut(filenumber, fs70header, 55)
             fileoffset2 = 75
             ' Mips larger than the chosen resolution are skipped, and ttlmp consecutive mips are
             ' copied starting at resoption.
